@@ -7,9 +7,15 @@ Imports AppCore
 
 Partial Public Class Venta
 
-
-
-
+    ' Columns of the sale grid, each named as its field.
+    Private dgvcSubTotal As New DataGridViewTextBoxColumn With {.Name = "dgvcSubTotal"}
+    Private dgvcRecargoEquivalencia As New DataGridViewTextBoxColumn With {.Name = "dgvcRecargoEquivalencia"}
+    Private dgvcIVA As New DataGridViewTextBoxColumn With {.Name = "dgvcIVA"}
+    Private dgvcDescuento As New DataGridViewTextBoxColumn With {.Name = "dgvcDescuento"}
+    Private dgvcImporteRecargoEquivalencia As New DataGridViewTextBoxColumn With {.Name = "dgvcImporteRecargoEquivalencia"}
+    Private dgvcCodArticulo As New DataGridViewTextBoxColumn With {.Name = "dgvcCodArticulo"}
+    Private dgvcCodArticuloPrincipal As New DataGridViewTextBoxColumn With {.Name = "dgvcCodArticuloPrincipal"}
+    Private dgvcTrabajoRealizado As New DataGridViewTextBoxColumn With {.Name = "dgvcTrabajoRealizado"}
 
     ''' <summary>
     ''' Applies cantidadFactura as a percentage discount to every row, recomputes both taxes on the
@@ -156,6 +162,18 @@ Partial Public Class Venta
 
         Dim resultado As Integer = GlobalState.NetConnection.Update_BD_Local("articulos", consultaStock, CStr(IsPosted), IsPosted, "codArticulo=" & CLng(codArticulo), False, "", "", "", -1)
     End Sub
+
+    ''' <summary>The article's units sold so far; 0 when it has none or no row.</summary>
+    Private Function GetSoldUnits(ByVal conexion As ConexionNet, ByVal codArticulo As String) As Double
+        Dim unidades As Object = EjecutarConParametros(conexion, "SELECT unidadesVendidas FROM articulos WHERE codArticulo=?", CLng(codArticulo))
+        Return If(unidades Is Nothing OrElse IsDBNull(unidades), 0, CDbl(unidades))
+    End Function
+
+    ''' <summary>The article's units in stock; 0 when it has none or no row.</summary>
+    Private Function GetStockUnits(ByVal conexion As ConexionNet, ByVal codArticulo As String) As Double
+        Dim unidades As Object = EjecutarConParametros(conexion, "SELECT existencias FROM articulos WHERE codArticulo=?", CLng(codArticulo))
+        Return If(unidades Is Nothing OrElse IsDBNull(unidades), 0, CDbl(unidades))
+    End Function
 
     ''' <summary>
     ''' Returns today's highest numventa for Tienda 9999 plus 1, or 1 when there is none.

@@ -84,6 +84,66 @@ Partial Public Class Venta
         BorrarCabecera_Factura(bd, numVentaReal)
     End Sub
 
+    ''' <summary>
+    ''' Copies the closed invoice header with this number into Cabecera_Factura_Anuladas, as
+    ''' AnularCabecera_Factura_Temp does for a pending one; Dia is the business day of the default
+    ''' hours, since no terminal is named.
+    ''' </summary>
+    Public Sub AnularCabecera_Factura(ByVal bd As ConexionNet, ByVal NumFactura As Long, Optional ByVal codEmpleadoElimina As Long = -1)
+        EjecutarConParametros(bd, "INSERT INTO Cabecera_Factura_Anuladas (idCabeceraFactura, Empresa, Serie, CifDni, CodCliente, Nombre, " &
+                              "TotalAlbaran, ImporteEfectivo, NumTarjeta, Hora, CodEmpleado, NumAlbaran, " &
+                              "Procedencia, CodigoDepartamento, TipoIva, Retencion, Bloqueada, ImprimirTarifa, Dia, " &
+                              "EmitirTicket_Eur, Anulada, CodMoneda, FechaAnulacion) " &
+                              "SELECT idCabeceraFactura, Empresa, Serie, isnull(CifDni,0), isnull(CodCliente,0), Nombre, " &
+                              "isnull(TotalAlbaran,0), isnull(ImporteEfectivo,0), isnull(NumTarjeta,0), ?, CodEmpleado, NULL, " &
+                              "Procedencia, CodigoDepartamento, TipoIva, Retencion, Bloqueada, iif(ImprimirTarifa=-1,-1,0), ?, " &
+                              "EmitirTicket_Eur, iif(Anulada=-1,-1,0), CodMoneda, GETDATE() FROM Cabecera_Factura WHERE NumFactura=?",
+                              DateTime.Now.ToShortTimeString(), AsignarDiaVenta(bd, "").ToShortDateString(), NumFactura)
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the invoice's lines from L_VENTA_TEMP; a codigo narrows it to the one line of that
+    ''' codigo, codEmp and linea, as in AnularDetalle_Factura_Temp.
+    ''' </summary>
+    Sub BorrarDetalle_Factura_Temp(bd As ConexionNet, NumFactura As Long, Optional codigo As Long = -1, Optional codEmp As Long = -1, Optional linea As Integer = -1)
+        BorrarDetalle(bd, "L_VENTA_TEMP", NumFactura, codigo, codEmp, linea)
+    End Sub
+
+    ''' <summary>As BorrarDetalle_Factura_Temp, on the closed sale lines of L_VENTA.</summary>
+    Sub BorrarDetalle_Factura(bd As ConexionNet, NumFactura As Long, Optional codigo As Long = -1, Optional codEmp As Long = -1, Optional linea As Integer = -1)
+        BorrarDetalle(bd, "L_VENTA", NumFactura, codigo, codEmp, linea)
+    End Sub
+
+    Private Sub BorrarDetalle(bd As ConexionNet, tabla As String, NumFactura As Long, codigo As Long, codEmp As Long, linea As Integer)
+        If codigo > -1 Then
+            EjecutarConParametros(bd, "DELETE FROM " & tabla & " WHERE Num_Factura_Lanzadera=? and codigo=? and codEmp=? and linea=?", NumFactura, codigo, codEmp, linea)
+        Else
+            EjecutarConParametros(bd, "DELETE FROM " & tabla & " WHERE Num_Factura_Lanzadera=?", NumFactura)
+        End If
+    End Sub
+
+    Sub BorrarCabecera_Factura_Temp(bd As ConexionNet, NumFactura As Long)
+        EjecutarConParametros(bd, "DELETE FROM Cabecera_Factura_Temp WHERE NumFactura=?", NumFactura)
+    End Sub
+
+    Sub BorrarCabecera_Factura(bd As ConexionNet, NumFactura As Long)
+        EjecutarConParametros(bd, "DELETE FROM Cabecera_Factura WHERE NumFactura=?", NumFactura)
+    End Sub
+
+    ''' <summary>Deletes what the sale sent to the kitchen.</summary>
+    Sub BorrarEnviosAcocina(bd As ConexionNet, NumFactura As Long)
+        EjecutarConParametros(bd, "DELETE FROM EnviosAcocina WHERE NumFactura=?", NumFactura)
+    End Sub
+
+    ''' <summary>Runs sql with its "?" parameters in order; returns the first value it reads, if any.</summary>
+    Private Shared Function EjecutarConParametros(bd As ConexionNet, sql As String, ParamArray valores() As Object) As Object
+        Dim cmd As New OleDb.OleDbCommand(sql, bd._conexion)
+        For Each valor As Object In valores
+            cmd.Parameters.AddWithValue("?", valor)
+        Next
+        Return cmd.ExecuteScalar()
+    End Function
+
     Public Sub ObtenerFecha_ImporteVenta_X_numVenta(bd As ConexionNet, numventa As String, ByRef fecha As String, ByRef importe As String)
         Dim sql As String
         importe = StringResources.GetString(2326)

@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports UtilidadesNet
 Imports PanelTactil2017
-Imports FacturacionElectronicaPV
 
 
 Partial Public Class Venta

@@ -42,6 +42,15 @@ Partial Public Class frmCajaEntradas
         GlobalState.BorderColor = _colorizer.ObtenerColor_MarcoBoton
 
     End Sub
+
+    ''' <summary>
+    ''' Builds the window's controls, which wires their events, and starts the timer that marks
+    ''' the chosen ticket counts.
+    ''' </summary>
+    Private Sub ControlEventos()
+        InitializeComponent()
+        tmrResalto.Enabled = True
+    End Sub
     Private Sub TranslateForm()
         ' Exact string match. Any other language value causes the form to be translated through
         ' the shared OleConnection.

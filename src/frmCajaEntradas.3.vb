@@ -274,7 +274,64 @@ Partial Public Class frmCajaEntradas
         txtEntregaCliente.Focus()
     End Sub
 
-    Private Sub OnKeyButtonClick(sender As Object, e As EventArgs) Handles Button1.Click, bt_ce.Click, bt_0.Click, bt_7.Click, bt_3.Click, bt_2.Click, bt_1.Click, bt_4.Click, bt_8.Click, bt_5.Click, bt_9.Click, bt_6.Click
+    ''' <summary>
+    ''' The screen for a new sale: the chosen entry, an empty quantity, and no total, amount or
+    ''' payment method yet. The previous sale's panel stays as it is.
+    ''' </summary>
+    Public Sub pantallaInicial()
+        Label1.Text = GlobalState.TaxDescription
+        txtCant.Text = ""
+        txtTotal.Text = "0"
+        txtEntregaCliente.Text = ""
+        lblNomFPago.Text = ""
+        lblNomFPago.Tag = -1
+        PanelFormasPago.MostrarLista(New List(Of Object))
+        frmTotal.Visible = False
+        txtCant.Focus()
+    End Sub
+
+    Private Sub cmdCambiaPrecio_Click(sender As Object, e As EventArgs) Handles cmdCambiaPrecio.Click
+        Dim frm As New frmSelEntradas
+        If frm.ShowDialog() = DialogResult.OK Then pantallaInicial()
+        frm.Dispose()
+    End Sub
+
+    Private Sub cmdImpresora_Click(sender As Object, e As EventArgs) Handles cmdImpresora.Click
+        Dim frm As New frmImpresoras
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    Private Sub cmdCierre_Click(sender As Object, e As EventArgs) Handles cmdCierre.Click
+        Dim frm As New frmCierreCaja(GlobalState.OleConnection, GlobalState.CompanyCode, GlobalState.FiscalYear)
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    ' Consumption and cloakroom tickets that CerrarVenta prints per entry: 1, 2 or 3.
+    Private Sub cmdCons_Click(sender As Object, e As EventArgs) Handles cmdCons1.Click, cmdCons2.Click, cmdCons3.Click
+        _itemsPerEntry = CInt(DirectCast(sender, Button).Text)
+    End Sub
+
+    Private Sub cmdRop_Click(sender As Object, e As EventArgs) Handles cmdRop1.Click, cmdRop2.Click, cmdRop3.Click
+        _itemsPerLinen = CInt(DirectCast(sender, Button).Text)
+    End Sub
+
+    Private Sub tmrResalto_Tick(sender As Object, e As EventArgs) Handles tmrResalto.Tick
+        Dim consumos() As Button = {cmdCons1, cmdCons2, cmdCons3}
+        Dim roperos() As Button = {cmdRop1, cmdRop2, cmdRop3}
+        For i As Integer = 0 To 2
+            consumos(i).BackColor = If(i + 1 = _itemsPerEntry, color_resalto, color_boton)
+            roperos(i).BackColor = If(i + 1 = _itemsPerLinen, color_resalto, color_boton)
+        Next
+    End Sub
+
+    Private Sub cmdSalir_Click(sender As Object, e As EventArgs) Handles cmdSalir.Click
+        _cachedInstance = Nothing
+        Me.Close()
+    End Sub
+
+    Private Sub OnKeyButtonClick(sender As Object, e As EventArgs) Handles Button1.Click, ClearEntryButton.Click, KeypadButton0.Click, KeypadButton7.Click, KeypadButton3.Click, KeypadButton2.Click, KeypadButton1.Click, KeypadButton4.Click, KeypadButton8.Click, KeypadButton5.Click, KeypadButton9.Click, KeypadButton6.Click
         EscribirTeclado(sender)
     End Sub
 
@@ -295,7 +352,7 @@ Partial Public Class frmCajaEntradas
             Dim objTecla As Button = DirectCast(tecla, Button)
             ' Tags longer than one character are control keys, never digits.
             If objTecla.Tag.Length > 1 Then
-                If CStr(objTecla.Tag) = False Then
+                If CStr(objTecla.Tag) = "CE" Then
                     Tecleo = System.Windows.Forms.Keys.Back
                 Else
                     If CStr(objTecla.Tag) = False Then

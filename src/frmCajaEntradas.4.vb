@@ -247,6 +247,18 @@ Partial Public Class frmCajaEntradas
         Return numVenta
     End Function
 
+    ''' <summary>
+    ''' Saves the sale's line in L_VENTA under the invoice number: the chosen entry (code, name and
+    ''' price held in GlobalState), the quantity, the total and the employee.
+    ''' </summary>
+    Public Sub GrabarDetalle_Factura(ByVal NumFacReal As Long)
+        Dim cmd As New OleDb.OleDbCommand("INSERT INTO L_VENTA (Num_Factura_Lanzadera, linea, codigo, articulo, Cantidad, pvp, importe, codEmp) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", GlobalState.OleConnection)
+        For Each valor As Object In New Object() {NumFacReal, 1, GlobalState.TaxCode, GlobalState.TaxDescription, Val(txtCant.Text), GlobalState.SurchargeRate, CDbl(txtTotal.Text), _itemIndex}
+            cmd.Parameters.AddWithValue("?", valor)
+        Next
+        cmd.ExecuteNonQuery()
+    End Sub
+
     Public Sub GrabarCabecera_Factura(ByVal NumFacReal As Long)
         ' f is the business day, which can differ from the calendar date written with Date.Now
         ' below.

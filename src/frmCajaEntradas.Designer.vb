@@ -335,7 +335,7 @@ Partial Class frmCajaEntradas
         Me.cmdRop3.Size = New System.Drawing.Size(30, 30)
         Me.cmdRop3.TabIndex = 305
         Me.cmdRop3.Tag = ""
-        Me.cmdRop3.Text = "+"
+        Me.cmdRop3.Text = "3"
         Me.cmdRop3.UseVisualStyleBackColor = False
         '
         'cmdRop2
@@ -348,7 +348,7 @@ Partial Class frmCajaEntradas
         Me.cmdRop2.Size = New System.Drawing.Size(30, 30)
         Me.cmdRop2.TabIndex = 304
         Me.cmdRop2.Tag = ""
-        Me.cmdRop2.Text = "-"
+        Me.cmdRop2.Text = "2"
         Me.cmdRop2.UseVisualStyleBackColor = False
         '
         'cmdRop1
@@ -361,7 +361,7 @@ Partial Class frmCajaEntradas
         Me.cmdRop1.Size = New System.Drawing.Size(30, 30)
         Me.cmdRop1.TabIndex = 303
         Me.cmdRop1.Tag = ""
-        Me.cmdRop1.Text = "x10"
+        Me.cmdRop1.Text = "1"
         Me.cmdRop1.UseVisualStyleBackColor = False
         '
         'cmdCons3
@@ -374,7 +374,7 @@ Partial Class frmCajaEntradas
         Me.cmdCons3.Size = New System.Drawing.Size(30, 30)
         Me.cmdCons3.TabIndex = 302
         Me.cmdCons3.Tag = ""
-        Me.cmdCons3.Text = "+"
+        Me.cmdCons3.Text = "3"
         Me.cmdCons3.UseVisualStyleBackColor = False
         '
         'cmdCons2
@@ -387,7 +387,7 @@ Partial Class frmCajaEntradas
         Me.cmdCons2.Size = New System.Drawing.Size(30, 30)
         Me.cmdCons2.TabIndex = 301
         Me.cmdCons2.Tag = ""
-        Me.cmdCons2.Text = "-"
+        Me.cmdCons2.Text = "2"
         Me.cmdCons2.UseVisualStyleBackColor = False
         '
         'cmdCons1
@@ -400,7 +400,7 @@ Partial Class frmCajaEntradas
         Me.cmdCons1.Size = New System.Drawing.Size(30, 30)
         Me.cmdCons1.TabIndex = 300
         Me.cmdCons1.Tag = ""
-        Me.cmdCons1.Text = "x10"
+        Me.cmdCons1.Text = "1"
         Me.cmdCons1.UseVisualStyleBackColor = False
         '
         'Check2
@@ -664,7 +664,7 @@ Partial Class frmCajaEntradas
         Me.txtCant.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.txtCant.Size = New System.Drawing.Size(153, 78)
         Me.txtCant.TabIndex = 80
-        Me.txtCant.Text = "x10"
+        Me.txtCant.Text = "1"
         Me.txtCant.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'Label1
@@ -685,7 +685,7 @@ Partial Class frmCajaEntradas
         Me.KeypadButton3.Name = "bt_3"
         Me.KeypadButton3.Size = New System.Drawing.Size(90, 90)
         Me.KeypadButton3.TabIndex = 290
-        Me.KeypadButton3.Tag = "+"
+        Me.KeypadButton3.Tag = "3"
         Me.KeypadButton3.UseVisualStyleBackColor = True
         '
         'KeypadButton2
@@ -696,7 +696,7 @@ Partial Class frmCajaEntradas
         Me.KeypadButton2.Name = "bt_2"
         Me.KeypadButton2.Size = New System.Drawing.Size(90, 90)
         Me.KeypadButton2.TabIndex = 289
-        Me.KeypadButton2.Tag = "-"
+        Me.KeypadButton2.Tag = "2"
         Me.KeypadButton2.UseVisualStyleBackColor = True
         '
         'KeypadButton1
@@ -707,7 +707,7 @@ Partial Class frmCajaEntradas
         Me.KeypadButton1.Name = "bt_1"
         Me.KeypadButton1.Size = New System.Drawing.Size(90, 90)
         Me.KeypadButton1.TabIndex = 288
-        Me.KeypadButton1.Tag = "x10"
+        Me.KeypadButton1.Tag = "1"
         Me.KeypadButton1.UseVisualStyleBackColor = True
         '
         'KeypadButton4

@@ -313,7 +313,7 @@ Public Class frmSelEntradas
             If Me.TieneActivadoVeriFactu Then
 
                 If Me.ExisteConsentimientoVeriFactu Then
-                    Dim _conex As New ConexionNet(GlobalState.NetConnection._conexion)
+                    Dim _conex As New FacturacionElectronicaPV.ConexionNet(GlobalState.NetConnection._conexion)
                     Dim impuestoU As Boolean = FuncionesComunes.ComprobarImpuesto(_conex, txt_impuesto.Text, False)
                     If Not impuestoU Then
 
@@ -376,6 +376,7 @@ Public Class frmSelEntradas
     End Function
 
     Private Sub txt_nombre_GotFocus(sender As Object, e As EventArgs) Handles txt_nombre.GotFocus, txt_precioventa.GotFocus, txt_impuesto.GotFocus
+        campoTeclado = sender
         sender.BackColor = colores.ObtenerColor_Foco
     End Sub
 
@@ -406,6 +407,8 @@ Public Class frmSelEntradas
     End Sub
 
     Dim campoTeclado As TextBox
+    ' Los códigos de tecla de VB6 que usa el teclado en pantalla.
+    Const vbKeyBack As Integer = Keys.Back, vbKeySpace As Integer = Keys.Space, vbKeyReturn As Integer = Keys.Return
 
     Public Sub EscribirTeclado(tecla As Object)
         Dim key As Char, Caracteres As Integer

@@ -40,6 +40,9 @@ Module GlobalState
     Public LastSaleId As Long
     Public BusinessName As String
     Public CurrentSaleNumber As String
+    Public CurrentSaleNumber2 As Long
+    Public CurrentWaiterCode As String
+    Public CurrentUser As String
     Public Address As String
     Public Phone As String
     Public TaxId As String
