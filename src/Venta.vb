@@ -48,7 +48,7 @@ Partial Public Class Venta
         Dim dt As Data.DataTableReader
         dt = bd.ConsultaBD_DataTableReader("select * FROM numalbaran ")
         If dt.Read Then
-            numF = dt("ano")
+            numF = dt("cuenta")
             'aumentamos en uno 
             bd.Update_BD_Local("num_fac", "cuenta = " & (numF + 1), "", False, "numalbaran", False, "", "", "", -1)
         End If
@@ -128,7 +128,7 @@ Partial Public Class Venta
         Dim dt As Data.DataTableReader
         dt = bd.ConsultaBD_DataTableReader("select * FROM numbono")
         If dt.Read Then
-            numBono = dt("ano")
+            numBono = dt("cuenta")
             'aumentamos en uno 
             bd.Update_BD_Local("numbono", "cuenta = " & (numBono + 1), "", False, "numbono", False, "", "", "", -1)
         End If
@@ -170,7 +170,7 @@ Partial Public Class Venta
         Dim dt As Data.DataTableReader
         dt = bd.ConsultaBD_DataTableReader("select * FROM num_paga")
         If dt.Read Then
-            num = dt("ano")
+            num = dt("cuenta")
             'aumentamos en uno 
             bd.Update_BD_Local("numbono", "cuenta = " & (num + 1), "", False, "num_paga", False, "", "", "", -1)
         End If
@@ -263,7 +263,7 @@ Partial Public Class Venta
         Dim dt As Data.DataTableReader
         dt = bd.ConsultaBD_DataTableReader("select * FROM numabono")
         If dt.Read Then
-            numAbono = dt("ano")
+            numAbono = dt("cuenta")
             'aumentamos en uno 
             bd.Update_BD_Local("numbono", "cuenta = " & (numAbono + 1), "", False, "numabono", False, "", "", "", -1)
         End If

@@ -24,12 +24,12 @@ CREATE TABLE EnviosAcocina (NumFactura INTEGER);
 
 -- Counters
 CREATE TABLE num_fac (numfac INTEGER, numfacbol INTEGER, cuenta INTEGER);
-CREATE TABLE numbol (numfacbol INTEGER);
-CREATE TABLE numalbaran (ano INTEGER, cuenta INTEGER);
-CREATE TABLE numventa_caja_salida (cuenta INTEGER);
-CREATE TABLE numbono (ano INTEGER, cuenta INTEGER);
-CREATE TABLE num_paga (ano INTEGER, cuenta INTEGER);
-CREATE TABLE numabono (ano INTEGER, cuenta INTEGER);
+CREATE VIEW numbol AS SELECT numfacbol FROM num_fac;
+CREATE TABLE numalbaran (cuenta INTEGER);
+CREATE VIEW numventa_caja_salida AS SELECT cuenta FROM num_fac;
+CREATE TABLE numbono (cuenta INTEGER);
+CREATE TABLE num_paga (cuenta INTEGER);
+CREATE TABLE numabono (cuenta INTEGER);
 
 -- Business day, tax, customers and debt
 CREATE TABLE cajav_horario (nombre TEXT, horainicio TEXT, horafin TEXT);
