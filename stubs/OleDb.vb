@@ -2,7 +2,8 @@
 ' Access (ACE) provider is a Windows DLL. The file named by "Data Source" (backslashes read as '/')
 ' is a SQLite database opened through Mono.Data.Sqlite; a missing file is created from the .sql
 ' file of the same name beside it. SQLite is given isnull(a, b) and GETDATE(), which the program's
-' SQL uses and SQLite lacks. Commands take "?" parameters in order.
+' SQL uses and SQLite lacks, and a leading SELECT TOP n / TOP(n) is run as SQLite's LIMIT n.
+' Commands take "?" parameters in order.
 Imports System.IO
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
@@ -131,7 +132,9 @@ Namespace Global.System.Data.OleDb
         Private Function Preparar() As SqliteCommand
             If String.IsNullOrWhiteSpace(CommandText) Then Throw New InvalidOperationException("CommandText property has not been initialized")
             If Connection.State <> ConnectionState.Open Then Connection.Open()
-            Dim cmd As New SqliteCommand(Regex.Replace(CommandText, "\bisnull\s*\(", "ifnull(", RegexOptions.IgnoreCase), Connection.Sqlite)
+            Dim sql As String = Regex.Replace(CommandText, "\bisnull\s*\(", "ifnull(", RegexOptions.IgnoreCase)
+            sql = Regex.Replace(sql, "^\s*SELECT\s+TOP\s*\(?\s*(\d+)\s*\)?\s+(.*)$", "SELECT $2 LIMIT $1", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            Dim cmd As New SqliteCommand(sql, Connection.Sqlite)
             For Each valor As Object In Parameters
                 cmd.Parameters.Add(New SqliteParameter With {.Value = valor})
             Next
