@@ -140,7 +140,7 @@ Partial Public Class frmCajaEntradas
             lbl_Empleado.Tag = Empleado
             ' An empty Category gives "A", so "Ana" with Category "Perez" shows "Ana P" and with
             ' no Category shows "Ana A".
-            Dim inicialApellido As String = CStr(IIf(Empleado.Category.Length > 0, Empleado.Category.Substring(0, 1), "A"))
+            Dim inicialApellido As String = CStr(If(Empleado.Category.Length > 0, Empleado.Category.Substring(0, 1), "A"))
             lbl_Empleado.Text = Empleado.Description & " " & inicialApellido
             ' Code must convert to an integer or CInt throws.
             _itemIndex = CInt(Empleado.Code)
