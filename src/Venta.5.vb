@@ -180,6 +180,8 @@ Partial Public Class Venta
                 Dim aux As String = IIf(IsDBNull(MyDataReader4("CONFIG_COMAND")), "", MyDataReader4("CONFIG_COMAND"))
 
                 salir = False
+                Dim cajon As New DisenoTicket.CajonMonedas
+                cajon.Abrir(GlobalState.CurrentSaleNumber, GlobalState.ReceiptPrinter, conexname, puerto, bauds, paridad, databits)
 
             End If
         End If

@@ -17,30 +17,23 @@ Public Class VentaTests
     End Sub
 
     <Fact>
-    Public Sub Contadores_DevuelvenElNumeroGuardadoYEscribenLoQueSuCodigoEscribe()
-        Vaciar("num_fac", "numbol", "numalbaran", "ac", "numventa_caja_salida", "numbono", "num_paga", "numabono")
-        Assert.Equal({1L, 1L, 1L, 0L, 1L, 0L, 0L, 0L}, {venta.ObtenerNumFacReal(Bd(), False), venta.ObtenerNumFacReal(Bd(), True), venta.ObtenerNumAlbaran(Bd()), venta.ObtenerUltimoNumFacReal(Bd()),
-                                                      venta.ObtenerNumVenta(Bd()), venta.ObtenerNumBono(Bd()), venta.ObtenerNumPagoCuenta(Bd()), venta.ObtenerNumAbono(Bd())})
+    Public Sub Contadores_DanNumerosSeguidosYSuValorSinFila()
+        Vaciar("num_fac", "numalbaran", "ac", "numbono", "num_paga", "numabono")
+        Dim contadores As Func(Of Long)() = {Function() venta.ObtenerNumFacReal(Bd(), False), Function() venta.ObtenerNumFacReal(Bd(), True), Function() venta.ObtenerNumAlbaran(Bd()),
+                                             Function() venta.ObtenerNumVenta(Bd()), Function() venta.ObtenerNumBono(Bd()), Function() venta.ObtenerNumPagoCuenta(Bd()), Function() venta.ObtenerNumAbono(Bd())}
+        Assert.Equal({1L, 1L, 1L, 1L, 0L, 0L, 0L}, contadores.Select(Function(c) c()).ToArray())
+        Assert.Equal(0L, venta.ObtenerUltimoNumFacReal(Bd()))
 
-        Insertar("num_fac", "41, 0, 0")
-        Insertar("numbol", "7")
-        Insertar("numalbaran", "12, 0")
+        Insertar("num_fac", "41, 7, 20")
+        Insertar("numalbaran", "12")
         Insertar("ac", "5, 1, 10, 0, ''", "9, 1, 10, 0, ''")
-        Insertar("numventa_caja_salida", "20")
-        Insertar("numbono", "3, 0")
-        Insertar("num_paga", "6, 0")
-        Insertar("numabono", "8, 0")
+        Insertar("numbono", "3")
+        Insertar("num_paga", "6")
+        Insertar("numabono", "8")
 
-        Assert.Equal(41L, venta.ObtenerNumFacReal(Bd(), False))
-        Assert.Equal(7L, venta.ObtenerNumFacReal(Bd(), True))
-        Assert.Equal({42L, 8L}, {Valor("SELECT numfac FROM num_fac"), Valor("SELECT numfacbol FROM num_fac")})
-        Assert.Equal(12L, venta.ObtenerNumAlbaran(Bd()))
-        Assert.Equal(13L, Valor("SELECT cuenta FROM numalbaran"))
+        Assert.Equal({41L, 7L, 12L, 20L, 3L, 6L, 8L}, contadores.Select(Function(c) c()).ToArray())
+        Assert.Equal({42L, 8L, 13L, 21L, 4L, 7L, 9L}, contadores.Select(Function(c) c()).ToArray())
         Assert.Equal(9L, venta.ObtenerUltimoNumFacReal(Bd()))
-        Assert.Equal(20L, venta.ObtenerNumVenta(Bd()))
-        Assert.Equal(21L, Valor("SELECT cuenta FROM num_fac"))
-        Assert.Equal({3L, 6L, 8L}, {venta.ObtenerNumBono(Bd()), venta.ObtenerNumPagoCuenta(Bd()), venta.ObtenerNumAbono(Bd())})
-        Assert.Equal({4L, 7L, 9L}, {Valor("SELECT cuenta FROM numbono"), Valor("SELECT cuenta FROM num_paga"), Valor("SELECT cuenta FROM numabono")})
     End Sub
 
     <Fact>
@@ -61,6 +54,10 @@ Public Class VentaTests
     Public Sub Impuesto_SobreLaBaseOIncluidoEnElImporte()
         Assert.Equal(21.0, venta.ObtenerValorImpuesto(False, 100, 21))
         Assert.Equal(17.355, venta.ObtenerValorImpuesto(True, 100, 21))
+        Vaciar("configuracion")
+        Assert.True(venta.ObtenerImpuestoIncluido(Bd()))
+        Insertar("configuracion", "0")
+        Assert.False(venta.ObtenerImpuestoIncluido(Bd()))
     End Sub
 
     <Fact>
@@ -191,6 +188,23 @@ Public Class VentaTests
         venta.AumentoTotalCabecera(10, 11)
         Assert.Equal({20.0, 3.0, 1.0, 2.0}, {Valor("SELECT ValorEntregado FROM ventas WHERE NumVenta=11"), Valor("SELECT DevTarjeta FROM ventas WHERE NumVenta=11"),
                                              Valor("SELECT Vale1 FROM ventas WHERE NumVenta=11"), Valor("SELECT Vale2 FROM ventas WHERE NumVenta=11")})
+    End Sub
+
+    <Fact>
+    Public Sub AbrirCajetin_AbreElCajonConLosCincoValoresDelUsuario()
+        Dim impresora As String = IO.Path.Combine(Application.StartupPath, "datos", "impresora.txt")
+        IO.File.Delete(impresora)
+        Vaciar("FORMAS_PAGO")
+        Bd().GrabacionBD("INSERT INTO FORMAS_PAGO (CODIGO, CONFIG_COMAND) VALUES ('CAJA1', 'USB,COM3,9600,N,8'), ('CAJA2', NULL)")
+        GlobalState.CurrentSaleNumber = "15"
+        GlobalState.ReceiptPrinter = "TM"
+
+        GlobalState.CurrentUser = "CAJA2"
+        venta.AbrirCajetin(Bd(), Bd()._conexion)
+        Assert.False(IO.File.Exists(impresora))
+        GlobalState.CurrentUser = "CAJA1"
+        venta.AbrirCajetin(Bd(), Bd()._conexion)
+        Assert.EndsWith("|CAJON|15|TM|USB|COM3|9600|N|8", IO.File.ReadAllText(impresora).TrimEnd())
     End Sub
 
 End Class
