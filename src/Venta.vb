@@ -34,7 +34,7 @@ Partial Public Class Venta
         If dt.Read Then
             numF = dt(campoNum)
             'aumentamos en uno 
-            bd.Update_BD_Local("num_fac", campoNum & "= " & (numF + 1), "", False, "", False, "", "", "", -1)
+            bd.Update_BD_Local("num_fac", campoNum & "= " & (numF + 1), "", False, If(esBoleta, "numbol", ""), False, "", "", "", -1)
         End If
 
         Return numF
@@ -77,7 +77,7 @@ Partial Public Class Venta
         If dt.Read Then
             numF = dt("cuenta")
             'aumentamos en uno 
-            bd.Update_BD_Local("num_fac", "cuenta = " & (numF + 1), "", False, "", False, "", "", "", -1)
+            bd.Update_BD_Local("num_fac", "cuenta = " & (numF + 1), "", False, "numventa_caja_salida", False, "", "", "", -1)
         End If
 
         Return numF

@@ -18,14 +18,16 @@ Public Class VentaTests
 
     <Fact>
     Public Sub Contadores_DanNumerosSeguidosYSuValorSinFila()
-        Vaciar("num_fac", "numalbaran", "ac", "numbono", "num_paga", "numabono")
+        Vaciar("num_fac", "numbol", "numalbaran", "numventa_caja_salida", "ac", "numbono", "num_paga", "numabono")
         Dim contadores As Func(Of Long)() = {Function() venta.ObtenerNumFacReal(Bd(), False), Function() venta.ObtenerNumFacReal(Bd(), True), Function() venta.ObtenerNumAlbaran(Bd()),
                                              Function() venta.ObtenerNumVenta(Bd()), Function() venta.ObtenerNumBono(Bd()), Function() venta.ObtenerNumPagoCuenta(Bd()), Function() venta.ObtenerNumAbono(Bd())}
         Assert.Equal({1L, 1L, 1L, 1L, 0L, 0L, 0L}, contadores.Select(Function(c) c()).ToArray())
         Assert.Equal(0L, venta.ObtenerUltimoNumFacReal(Bd()))
 
-        Insertar("num_fac", "41, 7, 20")
+        Insertar("num_fac", "41")
+        Insertar("numbol", "7")
         Insertar("numalbaran", "12")
+        Insertar("numventa_caja_salida", "20")
         Insertar("ac", "5, 1, 10, 0, ''", "9, 1, 10, 0, ''")
         Insertar("numbono", "3")
         Insertar("num_paga", "6")

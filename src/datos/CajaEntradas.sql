@@ -23,10 +23,10 @@ CREATE TABLE Cabecera_Factura_Anuladas (idCabeceraFactura INTEGER, Empresa TEXT,
 CREATE TABLE EnviosAcocina (NumFactura INTEGER);
 
 -- Counters
-CREATE TABLE num_fac (numfac INTEGER, numfacbol INTEGER, cuenta INTEGER);
-CREATE VIEW numbol AS SELECT numfacbol FROM num_fac;
+CREATE TABLE num_fac (numfac INTEGER);
+CREATE TABLE numbol (numfacbol INTEGER);
 CREATE TABLE numalbaran (cuenta INTEGER);
-CREATE VIEW numventa_caja_salida AS SELECT cuenta FROM num_fac;
+CREATE TABLE numventa_caja_salida (cuenta INTEGER);
 CREATE TABLE numbono (cuenta INTEGER);
 CREATE TABLE num_paga (cuenta INTEGER);
 CREATE TABLE numabono (cuenta INTEGER);
