@@ -22,7 +22,7 @@ Partial Public Class Venta
         Dim sqlins As String
         While (dr.Read())
             ' Each value is sent as a quoted column=value pair in the list that Insert_BD_Local
-            ' receives.
+            ' receives; a missing numeroCliente goes as NULL.
             sqlins = "codigo='" & TextoSql(dr.Item("codigo")) & "'"
             sqlins = sqlins & ",codEmp='" & TextoSql(dr.Item("codEmp")) & "'"
             sqlins = sqlins & ",linea='" & TextoSql(dr.Item("linea")) & "'"
@@ -35,7 +35,7 @@ Partial Public Class Venta
             ' value other than -1 is stored as 0, so 1 becomes 0.
             sqlins = sqlins & ",negativo='" & IIf(dr.Item("negativo") = -1, -1, 0) & "'"
             sqlins = sqlins & ",dataArea='" & IIf(dr.Item("dataArea") = -1, -1, 0) & "'"
-            sqlins = sqlins & ",numeroCliente='" & TextoSql(IIf(IsDBNull(dr.Item("numeroCliente")), "null", dr.Item("numeroCliente"))) & "'"
+            sqlins = sqlins & ",numeroCliente=" & If(IsDBNull(dr.Item("numeroCliente")), "NULL", "'" & TextoSql(dr.Item("numeroCliente")) & "'")
             sqlins = sqlins & ",idTrabajador='" & TextoSql(dr.Item("idTrabajador")) & "'"
             sqlins = sqlins & ",pagado='" & TextoSql(dr.Item("pagado")) & "'"
             sqlins = sqlins & ",facturado='" & TextoSql(dr.Item("facturado")) & "'"
@@ -77,13 +77,14 @@ Partial Public Class Venta
             sqlins = sqlins & ",importe='" & TextoSql(dr.Item("importe")) & "'"
             sqlins = sqlins & ",negativo='" & IIf(dr.Item("negativo") = -1, -1, 0) & "'"
             sqlins = sqlins & ",dataArea='" & IIf(dr.Item("dataArea") = -1, -1, 0) & "'"
-            sqlins = sqlins & ",numeroCliente='" & TextoSql(IIf(IsDBNull(dr.Item("numeroCliente")), "null", dr.Item("numeroCliente"))) & "'"
+            sqlins = sqlins & ",numeroCliente=" & If(IsDBNull(dr.Item("numeroCliente")), "NULL", "'" & TextoSql(dr.Item("numeroCliente")) & "'")
             sqlins = sqlins & ",idTrabajador='" & TextoSql(dr.Item("idTrabajador")) & "'"
             sqlins = sqlins & ",pagado='" & TextoSql(dr.Item("pagado")) & "'"
             sqlins = sqlins & ",facturado='" & TextoSql(dr.Item("facturado")) & "'"
             sqlins = sqlins & ",Num_Factura_Lanzadera='" & TextoSql(dr.Item("Num_Factura_Lanzadera")) & "'"
             sqlins &= ",anulado='-1'"
             sqlins = sqlins & ",fechaAnulacion='" & DateTime.Now.ToShortDateString() & "'"
+            sqlins = sqlins & ",Negativo_DataArea='" & TextoSql(dr.Item("Negativo_DataArea")) & "'"
             bd.Insert_BD_Local("Temp_Linea_Anulada_Factura", sqlins, "", False, "")
         End While
         dr.Close()

@@ -83,7 +83,7 @@ Public Class VentaTests
         Vaciar("L_VENTA_TEMP", "L_VENTA", "Cabecera_Factura_Temp", "Cabecera_Factura", "Temp_Linea_Anulada_Factura", "Cabecera_Factura_Temp_Anuladas", "Cabecera_Factura_Anuladas", "EnviosAcocina", "cajav_horario")
         For Each tabla As String In {"L_VENTA_TEMP", "L_VENTA"}
             For Each factura As Integer In {10, 10, 11}
-                Bd().GrabacionBD("INSERT INTO " & tabla & " (Num_Factura_Lanzadera, codigo, codEmp, linea, articulo, Cantidad, importe) VALUES (" & factura & ", 3, 1, 1, 'Adulto', 2, 9)")
+                Bd().GrabacionBD("INSERT INTO " & tabla & " (Num_Factura_Lanzadera, codigo, codEmp, linea, articulo, Cantidad, importe, Negativo_DataArea) VALUES (" & factura & ", 3, 1, 1, 'Adulto', 2, 9, -1)")
             Next
         Next
         For Each tabla As String In {"Cabecera_Factura_Temp", "Cabecera_Factura"}
@@ -95,7 +95,7 @@ Public Class VentaTests
         venta.BorrarVentaTemporal(Bd(), 10, "CAJA1")
         venta.BorrarVentaCerrada(Bd(), 10)
 
-        Assert.Equal(4L, Valor("SELECT COUNT(*) FROM Temp_Linea_Anulada_Factura WHERE Num_Factura_Lanzadera=10 AND anulado=-1 AND articulo='Adulto'"))
+        Assert.Equal(4L, Valor("SELECT COUNT(*) FROM Temp_Linea_Anulada_Factura WHERE Num_Factura_Lanzadera=10 AND anulado=-1 AND articulo='Adulto' AND Negativo_DataArea=-1 AND numeroCliente IS NULL"))
         Assert.Equal(100L, Valor("SELECT idCabeceraFactura FROM Cabecera_Factura_Temp_Anuladas WHERE Nombre='Ana' AND FechaAnulacion IS NOT NULL"))
         Assert.Equal(100L, Valor("SELECT idCabeceraFactura FROM Cabecera_Factura_Anuladas WHERE Nombre='Ana' AND TotalAlbaran=18 AND FechaAnulacion IS NOT NULL"))
         For Each consulta As String In {"SELECT COUNT(*) FROM Cabecera_Factura_Temp_Anuladas", "SELECT COUNT(*) FROM Cabecera_Factura_Anuladas",
