@@ -49,6 +49,7 @@ Partial Public Class Venta
         If dt_vc.Read Then
             cantidad = dt_vc(StringResources.GetString(19052))
         End If
+        dt_vc.Close()
 
         Return cantidad
 

@@ -73,9 +73,9 @@ Partial Public Class Venta
         'Importante: el campo COMENTARIOS de la tabla FACTURAS, se utilizara
         ' como Descuento.
 
-        MiUpdate = "TOTAL=" & total & ","
-        MiUpdate = MiUpdate + "IOC2=" & impuesto & ","
-        MiUpdate = MiUpdate + "COMENTARIOS=" & descuento & ","
+        MiUpdate = "TOTAL=" & Str(total) & ","
+        MiUpdate = MiUpdate + "IOC2=" & Str(impuesto) & ","
+        MiUpdate = MiUpdate + "COMENTARIOS=" & Str(descuento) & ","
 
         Dim resultado As Integer = bd.Update_BD_Local("FACTURAS", MiUpdate, "", False, "CODIGO=" & GlobalState.CurrentSaleNumber2, False, "", "", "", -1L)
 
@@ -95,13 +95,13 @@ Partial Public Class Venta
         Dim temphora As Date = System.DateTime.Now.ToShortTimeString
 
         MiInsert = MiInsert + "CODIGO=" & GlobalState.CurrentSaleNumber2 & ","
-        MiInsert = MiInsert + "FECHA='" & System.DateTime.Now.ToShortDateString & ","
-        MiInsert = MiInsert + "COD_CLIENTE='" & codCliente & ","
-        MiInsert = MiInsert + "EMPLEADO='" & empleado & ","
-        MiInsert = MiInsert + "HORA='" & System.DateTime.Now.ToShortTimeString & ","
-        MiInsert = MiInsert + "CLAVE_E='" & codEmpleado & ","
-        MiInsert = MiInsert + "SERIE='" & GlobalState.CurrentWaiterCode & ","
-        MiInsert = MiInsert + "COD_ALBARAN='" & GlobalState.CurrentUser & ","
+        MiInsert = MiInsert + "FECHA='" & System.DateTime.Now.ToShortDateString & "',"
+        MiInsert = MiInsert + "COD_CLIENTE='" & codCliente & "',"
+        MiInsert = MiInsert + "EMPLEADO='" & Replace(empleado, "'", "''") & "',"
+        MiInsert = MiInsert + "HORA='" & System.DateTime.Now.ToShortTimeString & "',"
+        MiInsert = MiInsert + "CLAVE_E='" & codEmpleado & "',"
+        MiInsert = MiInsert + "SERIE='" & GlobalState.CurrentWaiterCode & "',"
+        MiInsert = MiInsert + "COD_ALBARAN='" & GlobalState.CurrentUser & "',"
         MiInsert = MiInsert + "OPERACION='',"
         MiInsert = MiInsert + "NOMBRE_COMERCIAL='',"
         MiInsert = MiInsert + "COD_GRUPO='',"
@@ -112,10 +112,10 @@ Partial Public Class Venta
         MiInsert = MiInsert + "NOMBRE_ARTICULO='',"
         MiInsert = MiInsert + "COD_BARRAS='',"
         MiInsert = MiInsert + "IVA_ARTICULO='',"
-        MiInsert = MiInsert + "NOMBRE_MESA='" & codMesa & ","
+        MiInsert = MiInsert + "NOMBRE_MESA='" & codMesa & "',"
         MiInsert = MiInsert + "CODIGOMESA='',"
-        MiInsert = MiInsert + "NOMBRE_SALON='" & codSalon & ","
-        MiInsert = MiInsert + "CODSALON=''"
+        MiInsert = MiInsert + "NOMBRE_SALON='" & codSalon & "',"
+        MiInsert = MiInsert + "CODSALON='',"
         Dim serie As String = ""
         MiInsert = MiInsert + "" & serie & ","
         MiInsert = MiInsert + "" & serie & ","
@@ -133,6 +133,7 @@ Partial Public Class Venta
         If MyDataReader2.Read Then
             porcentajeComision = MyDataReader2("COMISION_COMPARTIDA")
         End If
+        MyDataReader2.Close()
 
         Return porcentajeComision
     End Function
@@ -150,13 +151,14 @@ Partial Public Class Venta
             tempMiInsert = tempMiInsert + "CODVENTA=" & NumVentaParametro & ","
             tempMiInsert = tempMiInsert + "CODEMP=" & codEmp & ","
             tempMiInsert = tempMiInsert + "CODITEM=" & codItem & ","
-            tempMiInsert = tempMiInsert + "PORCENTAJE=" & porcentajeComision & ","
-            tempMiInsert = tempMiInsert + "TIPOITEM='" & tipo_Item & ","
-            tempMiInsert = tempMiInsert + "IMPORTE=" & FormatNumber(importe, 2) & ","
+            tempMiInsert = tempMiInsert + "PORCENTAJE=" & Str(porcentajeComision) & ","
+            tempMiInsert = tempMiInsert + "TIPOITEM='" & Replace(tipo_Item, "'", "''") & "',"
+            tempMiInsert = tempMiInsert + "IMPORTE=" & Str(Math.Round(importe, 2, MidpointRounding.AwayFromZero)) & ","
 
             bd.Insert_BD_Local("VENTASCOMPARTIDAS", tempMiInsert, _terminalCode, False, "")
 
         End If
+        MyDataReader.Close()
 
     End Sub
     Public Sub AbrirCajetin(ByVal bd As ConexionNet, ByVal con As OleDbConnection)
@@ -185,6 +187,7 @@ Partial Public Class Venta
 
             End If
         End If
+        MyDataReader4.Close()
 
     End Sub
 

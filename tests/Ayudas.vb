@@ -42,6 +42,21 @@ Public Module Ayudas
         GetType(frmCajaEntradas).GetField("_limitChecker", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(caja, New Utilidades1Net(GlobalState.NetConnection, GlobalState.CompanyCode, GlobalState.FiscalYear, caja.obtenerNombreBD(), Application.StartupPath))
     End Sub
 
+    ''' <summary>Runs accion in a culture whose decimal separator is a comma (es-ES).</summary>
+    Public Sub ConComaDecimal(ByVal accion As Action)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            accion()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    Public Function Privado(ByVal objeto As Object, ByVal metodo As String, ByVal ParamArray args() As Object) As Object
+        Return objeto.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(objeto, args)
+    End Function
+
     Public Function Campo(ByVal objeto As Object, ByVal nombre As String) As Object
         Return objeto.GetType().GetField(nombre, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(objeto)
     End Function

@@ -125,6 +125,21 @@ Public Class VentaTests
     End Sub
 
     <Fact>
+    Public Sub NuevaVenta_GuardaLaVentaConSuNumeroYSusTotalesConComaDecimal()
+        Vaciar("numventa_caja_salida", "IMPORTACIONPV", "Facturas")
+        Insertar("numventa_caja_salida", "20")
+        GlobalState.CurrentUser = ""
+
+        venta.NuevaVenta(Bd(), 5, "D'Angelo", "3", 2, 1)
+        Assert.Equal(20L, GlobalState.CurrentSaleNumber2)
+        Assert.Equal("D'Angelo", Valor("SELECT EMPLEADO FROM IMPORTACIONPV WHERE CODIGO=20 AND COD_CLIENTE=5 AND CLAVE_E='3' AND NOMBRE_MESA='2' AND NOMBRE_SALON='1'"))
+
+        Bd().GrabacionBD("INSERT INTO Facturas (CODIGO) VALUES (20)")
+        ConComaDecimal(Sub() venta.AumentarTotalesCabeceraFactura(Bd(), 12.5, 2.63, 0, 1.5))
+        Assert.Equal({12.5, 2.63}, {Valor("SELECT Total FROM Facturas WHERE CODIGO=20"), Valor("SELECT IOC2 FROM Facturas WHERE CODIGO=20")})
+    End Sub
+
+    <Fact>
     Public Sub VentaCompartida_LeeLaComisionYNoRepiteUnEmpleadoYaAnadido()
         Vaciar("CAMAREROS", "VENTASCOMPARTIDAS")
         Insertar("CAMAREROS", "3, 12.5", "4, 7")
@@ -133,6 +148,9 @@ Public Class VentaTests
         Assert.Equal(12.5, venta.obtenerComisionCompartidaXCodEmpleado(Bd(), 3))
         venta.AñadirEmpleadoVentaCompartidaTemp(Bd(), 30, 3, 5, "Corte", 15, 12.5)
         Assert.Equal(2L, Valor("SELECT COUNT(*) FROM VENTASCOMPARTIDAS"))
+
+        venta.AñadirEmpleadoVentaCompartidaTemp(Bd(), 30, 5, 5, "Corte", 1234.5, 7)
+        Assert.Equal(1234.5, Valor("SELECT IMPORTE FROM VENTASCOMPARTIDAS WHERE CODVENTA=30 AND CODEMP=5 AND CODITEM=5 AND TIPOITEM='Corte' AND PORCENTAJE=7"))
     End Sub
 
     <Fact>
