@@ -7,8 +7,8 @@ Public Sub CrearReferencia_Modificacion(ByVal bd As ConexionNet, ByVal numeroOri
         Dim secuencia As Integer = bd.GrabacionBD("INSERT INTO VENTAS_MODIFICACION(OBMVENTAS_MODIFICACION,FBMVENTAS_MODIFICACION,EBMVENTAS_MODIFICACION) VALUES('" & Replace(numeroOrigen, "'", "''") & "','" & Replace(fechaventa, "'", "''") & "', '" & AppCore.GlobalState.ActiveSeries & "')")
     End Sub
     Public Sub EliminarReferencia_Modificacion(ByVal bd As ConexionNet, ByVal numerodestino As String)
+        Dim secuencia3 As Integer = bd.GrabacionBD("DELETE FROM VENTAS_MODIFICACION WHERE EBMVENTAS_MODIFICACION = '" & AppCore.GlobalState.ActiveSeries & "' AND OBMVENTAS_MODIFICACION IN (SELECT IBMFACTURAS_MODIFICACION FROM FACTURAS_MODIFICACION WHERE NBMFACTURAS_MODIFICACION = '" & Replace(numerodestino, "'", "''") & "' AND EBMFACTURAS_MODIFICACION = '" & AppCore.GlobalState.ActiveSeries & "')")
         Dim secuencia2 As Integer = bd.GrabacionBD("DELETE FROM FACTURAS_MODIFICACION WHERE NBMFACTURAS_MODIFICACION = '" & Replace(numerodestino, "'", "''") & "' AND EBMFACTURAS_MODIFICACION = '" & AppCore.GlobalState.ActiveSeries & "'")
-        Dim secuencia3 As Integer = bd.GrabacionBD("DELETE FROM VENTAS_MODIFICACION WHERE EBMVENTAS_MODIFICACION = '" & AppCore.GlobalState.ActiveSeries & "'")
 
     End Sub
 
@@ -52,22 +52,22 @@ Public Sub CrearReferencia_Modificacion(ByVal bd As ConexionNet, ByVal numeroOri
         Dim consultaInsert As String
         ' The same count goes into OBV on every copied row. For example, three origin entries give
         ' OBV = 3 on all three copies.
-        Dim maxValor As Long = GetMaxValue(conexion, ventaOrigen)
+        Dim maxValor As Long = GetMaxValue(conexion, ventaOrigen, esDigital)
         Dim contador As Integer = 1
         ' From here on, a failing statement is skipped and the next one runs, so an error does not
         ' stop the loop.
         On Error Resume Next
         Dim consulta As String = "SELECT OBV,CBV,UBV,IABV,ClBV,SBV,NBV,BFV,RAV,FBV,IDVBV,IBV,ITVBV,ICBV,FVBV,ESBV from VENCIMIENTOS_BOLETAS where OPV = " & ventaOrigen
         If esDigital Then
-            consulta = "SELECT OVDV,CVDV,UVDV,IAVDV,ClVDV,SVDV,NVDV,BFV,RAV,FVDV,IDVVD,IVDV,ITVDV,ICVDV,FVVDV,ESVDV from VENCIMIENTOS_VENTAS_DIGITAL where OPV = " & ventaOrigen
+            consulta = "SELECT OVDV AS OBV,CVDV AS CBV,UVDV AS UBV,IAVDV AS IABV,ClVDV AS ClBV,SVDV AS SBV,NVDV AS NBV,BFV,RAV,FVDV AS FBV,IDVVD AS IDVBV,IVDV AS IBV,ITVDV AS ITVBV,ICVDV AS ICBV,FVVDV AS FVBV,ESVDV AS ESBV from VENCIMIENTOS_VENTAS_DIGITAL where OPV = " & ventaOrigen
         End If
         Dim lector As System.Data.DataTableReader = conexion.ConsultaBD_DataTableReader(consulta)
         While lector.Read()
             consultaInsert = "INSERT INTO VENCIMIENTOS_BOLETAS (OPV,OBV,CBV,UBV,IABV,ClBV,SBV,NBV,BFV,RAV, FBV,IDVBV,IBV,ITVBV,ICBV,FVBV,ESBV) VALUES(" & ventaDestino & ","
             consultaInsert = consultaInsert & maxValor
-            consultaInsert = consultaInsert & "," & lector.Item("CBV")
-            consultaInsert = consultaInsert & "," & lector.Item("UBV")
-            consultaInsert = consultaInsert & "," & lector.Item("IABV")
+            consultaInsert = consultaInsert & "," & Str(lector.Item("CBV"))
+            consultaInsert = consultaInsert & "," & Str(lector.Item("UBV"))
+            consultaInsert = consultaInsert & "," & Str(lector.Item("IABV"))
             consultaInsert = consultaInsert & "," & lector.Item("ClBV")
             consultaInsert = consultaInsert & "," & lector.Item("SBV")
             consultaInsert = consultaInsert & "," & lector.Item("NBV")
@@ -77,25 +77,25 @@ Public Sub CrearReferencia_Modificacion(ByVal bd As ConexionNet, ByVal numeroOri
             consultaInsert = consultaInsert & "," & IIf(lector.Item("FBV") = -1, -1, 0)
             ' A null IDVBV is written as 0.
             consultaInsert = consultaInsert & "," & If(IsDBNull(lector.Item("IDVBV")), "0", lector.Item("IDVBV"))
-            consultaInsert = consultaInsert & "," & lector.Item("IBV")
-            consultaInsert = consultaInsert & "," & lector.Item("ITVBV")
-            consultaInsert = consultaInsert & "," & lector.Item("ICBV")
-            consultaInsert = consultaInsert & "," & lector.Item("FVBV")
-            ' Copied rows are numbered 1, 2, 3... in the order the reader returns them.
+            consultaInsert = consultaInsert & "," & Str(lector.Item("IBV"))
+            consultaInsert = consultaInsert & "," & Str(lector.Item("ITVBV"))
+            consultaInsert = consultaInsert & "," & Str(lector.Item("ICBV"))
+            consultaInsert = consultaInsert & ",'" & lector.Item("FVBV") & "'"
+            ' Copied rows are numbered 1, 2, 3... in ESBV, in the order the reader returns them.
             consultaInsert = consultaInsert & "," & contador
-            consultaInsert = consultaInsert & " ," & lector.Item("ESBV") & ")"
+            consultaInsert = consultaInsert & ")"
             conexion.Insert_BD_Local("VENCIMIENTOS_BOLETAS", consultaInsert, _terminalCode, IsPosted, "")
             contador += 1
         End While
     End Sub
 
     ''' <summary>
-    ''' Counts only non-null ESBV values. For example, three entries with one null ESBV give 2. A
-    ''' null result gives 0.
+    ''' Counts only non-null ESBV values (ESVDV of a digital sale). For example, three entries with
+    ''' one null ESBV give 2. A null result gives 0.
     ''' </summary>
-    Private Function GetMaxValue(ByVal conexion As UtilidadesNet.ConexionNet, ByVal ventaOrigen As Long) As Long
+    Private Function GetMaxValue(ByVal conexion As UtilidadesNet.ConexionNet, ByVal ventaOrigen As Long, Optional ByVal esDigital As Boolean = False) As Long
         Dim cuenta As Long = 0
-        Dim mr As System.Data.DataTableReader = conexion.ConsultaBD_DataTableReader("select count(ESBV) AS CUENTA from VENCIMIENTOS_BOLETAS where OPV = " & ventaOrigen)
+        Dim mr As System.Data.DataTableReader = conexion.ConsultaBD_DataTableReader(If(esDigital, "select count(ESVDV) AS CUENTA from VENCIMIENTOS_VENTAS_DIGITAL", "select count(ESBV) AS CUENTA from VENCIMIENTOS_BOLETAS") & " where OPV = " & ventaOrigen)
         If mr.Read Then
             cuenta = CLng(IIf(IsDBNull(mr.Item("CUENTA")), 0, mr.Item("CUENTA")))
         End If
@@ -103,6 +103,6 @@ Public Sub CrearReferencia_Modificacion(ByVal bd As ConexionNet, ByVal numeroOri
     End Function
 
     Private Sub UpdateSaleDate(ByVal conexion As UtilidadesNet.ConexionNet, ByVal ventaNueva As Long, ByVal ventaOrigen As Long)
-        Dim resultado As Integer = conexion.GrabacionBD("UPDATE VENCIMIENTOS_BOLETAS SET OPV = " & ventaNueva & " , FBV = '" & CStr(obtenerFechaVenta(conexion, ventaOrigen, False)) & "' WHERE OPV = ")
+        Dim resultado As Integer = conexion.GrabacionBD("UPDATE VENCIMIENTOS_BOLETAS SET OPV = " & ventaNueva & " , FBV = '" & CStr(obtenerFechaVenta(conexion, ventaOrigen, False)) & "' WHERE OPV = " & ventaOrigen)
     End Sub
 End Class

@@ -168,7 +168,25 @@ Public Class VentaTests
         GlobalState.ActiveSeries = "A"
         venta.EliminarReferencia_Modificacion(Bd(), "200")
         Assert.Equal({"0", "201"}, {venta.obtenerNumFacturaModificacion(Bd(), "100"), venta.obtenerNumFacturaModificacion(Bd(), "101")})
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM VENTAS_MODIFICACION"))
+        Assert.Equal("101", Valor("SELECT group_concat(OBMVENTAS_MODIFICACION) FROM VENTAS_MODIFICACION"))
+    End Sub
+
+    <Fact>
+    Public Sub Vencimientos_SeCopianALaVentaNuevaNumeradosYPasanAOtraConLaFechaDeLaVenta()
+        Vaciar("VENCIMIENTOS_BOLETAS", "VENCIMIENTOS_VENTAS_DIGITAL", "ventas")
+        Bd().GrabacionBD("INSERT INTO VENCIMIENTOS_BOLETAS (OPV, OBV, CBV, UBV, IABV, ClBV, SBV, NBV, BFV, RAV, FBV, IDVBV, IBV, ITVBV, ICBV, FVBV, ESBV) VALUES " &
+                         "(5, 1, 2, 1, 0, 7, 1, 1, -1, 0, 0, NULL, 10.5, 21, 0, '2026-04-01', 4), (5, 1, 2, 1, 0, 7, 1, 1, 0, 0, 0, 3, 10.5, 21, 0, '2026-05-01', 8)")
+        Bd().GrabacionBD("INSERT INTO VENCIMIENTOS_VENTAS_DIGITAL (OPV, OVDV, CVDV, UVDV, IAVDV, ClVDV, SVDV, NVDV, BFV, RAV, FVDV, IDVVD, IVDV, ITVDV, ICVDV, FVVDV, ESVDV) VALUES " &
+                         "(6, 1, 1, 1, 0, 8, 1, 2, 0, 0, 0, 4, 30, 30, 0, '2026-06-01', 1)")
+        Bd().GrabacionBD("INSERT INTO ventas (OPV, FPV) VALUES (9, '2026-03-01')")
+
+        ConComaDecimal(Sub() Privado(venta, "InsertSaleDetails", Bd(), 5L, 9L, False))
+        Privado(venta, "InsertSaleDetails", Bd(), 6L, 10L, True)
+        Assert.Equal("9|2|1|10.5|2026-04-01,9|2|2|10.5|2026-05-01,10|1|1|30.0|2026-06-01",
+                     Valor("SELECT group_concat(OPV || '|' || OBV || '|' || ESBV || '|' || IBV || '|' || FVBV) FROM (SELECT * FROM VENCIMIENTOS_BOLETAS WHERE OPV > 5 ORDER BY OPV, ESBV)"))
+
+        Privado(venta, "UpdateSaleDate", Bd(), 11L, 9L)
+        Assert.Equal({2L, 0L}, {Valor("SELECT COUNT(*) FROM VENCIMIENTOS_BOLETAS WHERE OPV=11 AND FBV='" & CStr(New Date(2026, 3, 1)) & "'"), Valor("SELECT COUNT(*) FROM VENCIMIENTOS_BOLETAS WHERE OPV=9")})
     End Sub
 
     <Fact>
