@@ -58,10 +58,11 @@ Partial Public Class Venta
             txtInsert &= "AbnoAgregado=0;"
 
             ' The linked deferred invoice is updated only when Facturadiferida is positive, and
-            ' this happens before the refund row is inserted.
+            ' this happens before the refund row is inserted: its AcuCta goes to 0 when it owes
+            ' nothing.
             If dr("Facturadiferida") > 0 Then
-                Dim cadAcuComprobar = "UPDATE facturas set AcuCta=0 where Totaladeudado=0 And NumFacturaDiferida=" & Date.Now.Date & ";"
-                bd.Update_BD_Local("facturas", cadAcuComprobar, _terminalCode, IsPosted, "Where NumFactura=" & dr("Facturadiferida") & " and Terminal='" & _terminalCode & "'")
+                Dim cadAcuComprobar = "UPDATE facturas set AcuCta=0;"
+                bd.Update_BD_Local("facturas", cadAcuComprobar, _terminalCode, IsPosted, "Where Totaladeudado=0 And NumFactura=" & dr("Facturadiferida") & " and Terminal='" & _terminalCode & "'")
             End If
             bd.Insert_BD_Local("Facturas", txtInsert, _terminalCode, IsPosted)
         End If
@@ -82,8 +83,8 @@ Partial Public Class Venta
             ' The deposit never goes below zero. With 10 available and importe -15, the stored
             ' balance is 0.
             If final < 0 Then final = 0
-            Dim cadUp = "Update Clientes Set DinDeposito=" & final & ";"
-            bd.Update_BD_Local("facturas", cadUp, _terminalCode, IsPosted, "Where codigo=" & codigoCliente)
+            Dim cadUp = "Update Clientes Set DinDeposito=" & Str(final) & ";"
+            bd.Update_BD_Local("Clientes", cadUp, _terminalCode, IsPosted, "Where codigo=" & codigoCliente)
         End If
     End Sub
 
@@ -96,7 +97,7 @@ Partial Public Class Venta
     Public Sub PasoDetallesANuevaVenta(numVentaAnterior As Long, NumVenta As Long)
         Dim cadUp = "NumVenta=" & NumVenta & ";"
         ' Every DetallesVenta line of the previous sale is renumbered, with no terminal filter.
-        Dim dr = GlobalState.NetConnection.Update_BD_Local("DetallesVenta", cadUp, "", False, "NumVenta=" & numVentaAnterior)
+        Dim dr = GlobalState.NetConnection.Update_BD_Local("DetallesVenta", cadUp, "", False, "Where NumVenta=" & numVentaAnterior)
     End Sub
 
     ''' <summary>
@@ -119,10 +120,10 @@ Partial Public Class Venta
             devTarjeta = IIf(IsDBNull(dr("DevTarjeta")), 0, dr("DevTarjeta"))
         End If
         Dim CadUP As String = "" 'Asignamos el importe en Valor entregrado sin restar
-        CadUP = "Update Ventas Set ValorEntregado = " & valorEntregado & ";"
-        CadUP = CadUP & "Update Ventas Set DevTarjeta = " & devTarjeta & ";"
-        CadUP = CadUP & "Update Ventas Set Vale1 = " & vale1 & ";"
-        CadUP = CadUP & "Update Ventas Set Vale2 = " & vale2 & ";"
+        CadUP = "Update Ventas Set ValorEntregado = " & Str(valorEntregado) & ";"
+        CadUP = CadUP & "Update Ventas Set DevTarjeta = " & Str(devTarjeta) & ";"
+        CadUP = CadUP & "Update Ventas Set Vale1 = " & Str(vale1) & ";"
+        CadUP = CadUP & "Update Ventas Set Vale2 = " & Str(vale2) & ";"
         GlobalState.NetConnection.Update_BD_Local("Ventas", CadUP, "", False, "Where NumVenta=" & NumVenta)
     End Sub
 
@@ -161,7 +162,7 @@ Partial Public Class Venta
         Dim cadMov As String = "SELECT * FROM Facturas where EsDiferido< 0 And FechaVenta=" & Format(Date.Now, busqueda) & " and FechaHoraEntrega<=" & Format(Date.Now, busqueda) & " and NumFacturaDiferida=" & Replace(CStr(identificadorVenta), "&", "")
         Dim dr1 = GlobalState.NetConnection.ConsultaBD_DataTableReader(cadMov)
         ' When no row matches, the result is False.
-        If (dr1.Read AndAlso dr1("EsDiferido") > 0) Then yaUsado = True
+        If (dr1.Read AndAlso dr1("EsDiferido") < 0) Then yaUsado = True
         Return yaUsado
     End Function
 

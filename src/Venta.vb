@@ -245,11 +245,11 @@ Partial Public Class Venta
             sql = " VALUES(" & numPago & ","
             sql = sql & numfac & ","
             sql = sql & dt("codcliente") & ","
-            sql = sql & deuda & ","
-            sql = sql & dt("Totfac") & ","
+            sql = sql & Str(deuda) & ","
+            sql = sql & Str(dt("Totfac")) & ","
             sql &= "0,"
-            sql = sql & dt("fecha") & ","
-            sql = sql & idcobro & ","
+            sql = sql & "'" & dt("fecha") & "',"
+            sql = sql & "'" & idcobro & "')"
             'insertamos los datos
             bd.Insert_BD_Local("pagacuen", sql, _terminalCode, IsPosted, "")
 

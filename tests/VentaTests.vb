@@ -76,6 +76,10 @@ Public Class VentaTests
         Assert.False(venta.TieneDeuda(Bd(), 9, deuda))
         Assert.Equal(0.0, deuda)
         Assert.Equal({True, False}, {venta.FacturaTieneDeuda(Bd(), 5), venta.FacturaTieneDeuda(Bd(), 6)})
+
+        Vaciar("pagacuen", "num_paga")
+        ConComaDecimal(Sub() venta.GenerarDeuda(Bd(), 5, 40.5))
+        Assert.Equal(40.5, Valor("SELECT deuda FROM pagacuen WHERE numfac=5 AND codcliente=7 AND totfac=100 AND idcobro=''"))
     End Sub
 
     <Fact>
@@ -215,6 +219,14 @@ Public Class VentaTests
         Assert.Equal({-1L, 1L, -1L, 0L}, {abono("NumVenta"), abono("TFPago"), abono("Desglosado"), abono("Entregado")})
         Assert.Equal({-12.5, 12.1}, {abono("AcuCta"), abono("Total")})
         Assert.Equal({"Ana", venta.AsignarDiaVenta(Bd(), "CAJA1").ToShortDateString()}, {abono("Dependienta"), abono("FechaVenta")})
+
+        Bd().GrabacionBD("INSERT INTO Facturas (NumVenta, AcuCta, Total, Facturadiferida) VALUES (9, 5, 5, 20)")
+        Bd().GrabacionBD("INSERT INTO Facturas (NumFactura, Terminal, Totaladeudado, AcuCta) VALUES (20, '', 0, 30), (21, '', 0, 30)")
+        venta.GrabarCabecera_Abono(Bd(), "CAJA1", 4, 9, 1, 0, -1)
+        Assert.Equal({0.0, 30.0}, {Valor("SELECT AcuCta FROM Facturas WHERE NumFactura=20"), Valor("SELECT AcuCta FROM Facturas WHERE NumFactura=21")})
+
+        Bd().GrabacionBD("INSERT INTO Facturas (EsDiferido, FechaVenta, FechaHoraEntrega, NumFacturaDiferida) VALUES (-1, '" & Format(Date.Now, "yyyyMMdd") & "', '" & Format(Date.Now, "yyyyMMdd") & "', '77')")
+        Assert.Equal({True, False}, {venta.ExisteCobroHoy(77), venta.ExisteCobroHoy(78)})
 
         venta.AumentarDinDeposito(Bd(), 5, 20)
         Assert.Equal(20.0, Valor("SELECT DinDeposito FROM clientes WHERE codigo=5"))
