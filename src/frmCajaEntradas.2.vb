@@ -89,13 +89,14 @@ Partial Public Class frmCajaEntradas
                     Dim CadenaConexion As String
                     CadenaConexion = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & fichero
                     GlobalState.OleConnection = New OleDb.OleDbConnection(CadenaConexion)
-                    ' An Open failure is swallowed, which leaves OleConnection assigned but
-                    ' closed.
+                    ' An Open failure goes on to the error message below, and leaves OleConnection
+                    ' assigned but closed.
                     Try
                         GlobalState.OleConnection.Open()
 
                     Catch ex As Exception
                         'coloco un breakpoint en esta linea para comprobar el error.
+                        Throw
                     End Try
 
                 End If

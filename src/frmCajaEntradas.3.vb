@@ -180,6 +180,7 @@ Partial Public Class frmCajaEntradas
             _pendingItems.Add(objFPago)
             ordenColores = ordenColores + 1
         End While
+        drFP.Close()
 
         PanelFormasPago.MostrarLista(_pendingItems)
 

@@ -323,6 +323,7 @@ Partial Public Class frmCajaEntradas
                 hora1 = CDate(rs(StringResources.Mensaje(4299))).Hour
             End If
         End If
+        rs.Close()
         If hora > hora1 Then
             If hora_actual < hora1 Then f = f.AddDays(-1)
         End If

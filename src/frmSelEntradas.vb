@@ -213,7 +213,7 @@ Public Class frmSelEntradas
         Dim codigo As Long = ObtenerCodigoProducto()
         sql = StringResources.Texto(4345) & codigo & StringResources.Texto(3555)
 
-        sql = sql & StringResources.Texto(9304) & txt_nombre.Text & StringResources.Texto(3555)
+        sql = sql & StringResources.Texto(9304) & Replace(txt_nombre.Text, "'", "''") & StringResources.Texto(3555)
 
         sql = sql & StringResources.Texto(9319) & valorcosto & StringResources.Texto(3555)
 
@@ -352,7 +352,7 @@ Public Class frmSelEntradas
             resultado = False
 
             'Hago que no de error en cliente_web
-            GlobalState.NetConnection.GrabacionBD("update opciones set valor1='DESACTIVADA' where opcion='AUTFACT'")
+            GlobalState.NetConnection.GrabacionBD("insert into opciones (opcion, valor1) values ('AUTFACT', 'DESACTIVADA')")
 
         End If
 
@@ -380,7 +380,7 @@ Public Class frmSelEntradas
         sender.BackColor = colores.ObtenerColor_Foco
     End Sub
 
-    Private Sub txt_precioventa_LostFocus(sender As Object, e As EventArgs) Handles txt_precioventa.LostFocus
+    Private Sub txt_precioventa_LostFocus(sender As Object, e As EventArgs) Handles txt_nombre.LostFocus, txt_precioventa.LostFocus, txt_impuesto.LostFocus
         sender.BackColor = colores.ObtenercolorTextBox
     End Sub
 

@@ -222,10 +222,10 @@ Module GlobalState
             ' DBNull.ToString returns "", so null columns arrive as empty strings.
             item = New PanelItem(_DataTableReader.Item(StringResources.GetString(3347)).ToString, _DataTableReader.Item(StringResources.GetString(3360)).ToString, _DataTableReader.Item(StringResources.GetString(12770)).ToString, _DataTableReader.Item(StringResources.GetString(3373)).ToString, _DataTableReader.Item(StringResources.GetString(3386)).ToString, _DataTableReader.Item(StringResources.GetString(12789)).ToString)
 
-            ' The label joins the description with the first character of the category, so an
-            ' empty category throws here. A null image column becomes "", which makes
+            ' The label joins the description with the first character of the category, none
+            ' when the category is empty. A null image column becomes "", which makes
             ' CreateButtonPanel skip the image.
-            panel = CreateButtonPanel(item, "", IIf(IsDBNull(_DataTableReader.Item(StringResources.GetString(3373))), "", _DataTableReader.Item(StringResources.GetString(3373))), BorderColor, LabelColor, buttonColor, _DataTableReader.Item(StringResources.GetString(3360)) & StringResources.GetString(3138) & _DataTableReader.Item(StringResources.GetString(12770)).ToString.Substring(0, 1) & StringResources.GetString(479), True, 9, FontStyle.Regular, False, False)
+            panel = CreateButtonPanel(item, "", IIf(IsDBNull(_DataTableReader.Item(StringResources.GetString(3373))), "", _DataTableReader.Item(StringResources.GetString(3373))), BorderColor, LabelColor, buttonColor, _DataTableReader.Item(StringResources.GetString(3360)) & StringResources.GetString(3138) & Left(_DataTableReader.Item(StringResources.GetString(12770)).ToString, 1) & StringResources.GetString(479), True, 9, FontStyle.Regular, False, False)
 
             items.Add(panel)
             index += 1
