@@ -16,15 +16,14 @@ Partial Public Class frmCajaEntradas
 
         ' ObtenerDimensiones fills both fields before CambiarTamaño uses them. Afterwards they are
         ' overwritten with the form's new width and height.
-        GlobalState.Resizer.ObtenerDimensiones(_savedWidth, _deliveredAmount)
-        GlobalState.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, _savedWidth, _deliveredAmount, True)
+        GlobalState.Resizer.ObtenerDimensiones(_savedWidth, _savedHeight)
+        GlobalState.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, _savedWidth, _savedHeight, True)
         _savedWidth = Me.Width
-        _deliveredAmount = Me.Height
+        _savedHeight = Me.Height
 
         TranslateForm()
 
-        _baseColor = _colorizer.Obtenercolorletra ' color del formulario padre(Administrador)
-        _baseColor = _colorizer.Obtenercolorletra
+        _textColor = _colorizer.Obtenercolorletra ' color del formulario padre(Administrador)
 
         Me.color_padre = _colorizer.ObtenercolorHijo
         Me.color_resalto = _colorizer.ObtenerColor_Resalto
@@ -101,7 +100,7 @@ Partial Public Class frmCajaEntradas
 
                 End If
             Catch ex As Exception
-                Dim bol As DialogResult = MessageBox.Show("ERROR, al abrir la Base de Datos:" & ex.Message)
+                MessageBox.Show("ERROR, al abrir la Base de Datos:" & ex.Message)
             End Try
         Else
 
@@ -173,20 +172,17 @@ Partial Public Class frmCajaEntradas
 
     End Sub
 
-    ''' <summary>
-    ''' This handler runs on ResizeBegin, not on Load.
-    ''' </summary>
-    Private Sub OnFormLoadEvent(sender As Object, e As EventArgs) Handles Me.ResizeBegin
+    Private Sub frmCajaEntradas_ResizeBegin(sender As Object, e As EventArgs) Handles Me.ResizeBegin
 
     End Sub
 
-    Private Sub OnFormClosingEvent(sender As Object, e As EventArgs) Handles Me.ResizeEnd
+    Private Sub frmCajaEntradas_ResizeEnd(sender As Object, e As EventArgs) Handles Me.ResizeEnd
 
     End Sub
-    Private Sub OnFormActivatedEvent(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmCajaEntradas_Resize(sender As Object, e As EventArgs) Handles Me.Resize
     End Sub
 
-    Private Sub OnTimerTick(sender As Object, e As EventArgs) Handles tmrIdiomas.Tick
+    Private Sub tmrIdiomas_Tick(sender As Object, e As EventArgs) Handles tmrIdiomas.Tick
         ' Disabling the timer on its first tick makes it fire only once per enabling.
         tmrIdiomas.Enabled = False
     End Sub

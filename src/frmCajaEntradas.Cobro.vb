@@ -41,7 +41,7 @@ Partial Public Class frmCajaEntradas
     Private Sub EntregaKeyPress(sender As Object, e As KeyPressEventArgs) Handles txtEntregaCliente.KeyPress
         Dim unaComp As New ComprobacionesNet
         e.KeyChar = unaComp.textoNumerico(e.KeyChar, sender, GlobalState.DecimalPlaces)
-        If e.KeyChar = Convert.ToChar(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             TerminarVenta(Me.cmdTerminarVenta, Nothing)
         End If
     End Sub
@@ -49,8 +49,8 @@ Partial Public Class frmCajaEntradas
     Private Sub CantKeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCant.KeyPress
         Dim unaComp As New ComprobacionesNet
         e.KeyChar = unaComp.textoSoloNumeros(e.KeyChar)
-        If e.KeyChar = Convert.ToChar(13) Then
-            Me.OnQuantityChanged(Me.cmdAceptar, Nothing)
+        If e.KeyChar = ControlChars.Cr Then
+            Me.cmdAceptar_Click(Me.cmdAceptar, Nothing)
         End If
 
     End Sub
@@ -118,14 +118,14 @@ Partial Public Class frmCajaEntradas
             End If
         End If
 
-        Dim impresora As New Imprimir(GlobalState.NetConnection, _processorPath, GlobalState.DecimalPlaces, -1, 1, False)
+        Dim impresora As New Imprimir(GlobalState.NetConnection, _companyAndYear, GlobalState.DecimalPlaces, -1, 1, False)
         Dim cont As Integer
         If Check1.Checked Then
             ' Val gives 0 for empty or non-numeric text, so no tickets print. Otherwise the count
             ' is quantity × tickets per unit, for example 3 × 2 = 6 admission tickets.
             Dim cantidad As Integer = Val(txtCant.Text)
             For cont = 1 To cantidad
-                For con As Integer = 1 To _itemsPerEntry
+                For con As Integer = 1 To _consumptionTickets
                     impresora.ImpresionEntrada(GlobalState.LastSequence, GlobalState.CurrentSaleNumber, GlobalState.TaxDescription)
                 Next
             Next
@@ -134,7 +134,7 @@ Partial Public Class frmCajaEntradas
         If Check2.Checked Then
             Dim cantidad As Integer = Val(txtCant.Text)
             For cont = 1 To cantidad
-                For con As Integer = 1 To _itemsPerLinen
+                For con As Integer = 1 To _cloakroomTickets
                     impresora.ImpresionRopero(GlobalState.LastSequence, GlobalState.CurrentSaleNumber, GlobalState.TaxDescription)
                 Next
             Next
@@ -156,7 +156,7 @@ Partial Public Class frmCajaEntradas
                     ' before it blocks.
                     Me.Label21.Refresh()
                     Me.ProgressBar1.PerformStep()
-                    Dim PModelos As New EnviarFacturaPV_R(conE, GlobalState.CurrentSaleNumber, GlobalState.LastSequence, NumFacReal, txtEntregaCliente.Text, devoluc, GlobalState.ReceiptHeader, GlobalState.ReceiptPrinter, GlobalState.DecimalPlaces, _processorPath, False, 1, Me.Check3.Checked)
+                    Dim PModelos As New EnviarFacturaPV_R(conE, GlobalState.CurrentSaleNumber, GlobalState.LastSequence, NumFacReal, txtEntregaCliente.Text, devoluc, GlobalState.ReceiptHeader, GlobalState.ReceiptPrinter, GlobalState.DecimalPlaces, _companyAndYear, False, 1, Me.Check3.Checked)
                     PModelos.Enviar()
                     Me.ProgressBar1.PerformStep()
                     frEnviandoTicketBai.Visible = False
@@ -176,7 +176,7 @@ Partial Public Class frmCajaEntradas
                         frEnviandoTicketBai.Visible = True
                         Me.Label21.Refresh()
                         Me.ProgressBar1.PerformStep()
-                        Dim PModelos As New EnviarFacturaVF_R(conE, GlobalState.CurrentSaleNumber, GlobalState.LastSequence, NumFacReal, txtEntregaCliente.Text, devoluc, GlobalState.ReceiptHeader, GlobalState.ReceiptPrinter, GlobalState.DecimalPlaces, _processorPath, False, 1, Me.Check3.Checked)
+                        Dim PModelos As New EnviarFacturaVF_R(conE, GlobalState.CurrentSaleNumber, GlobalState.LastSequence, NumFacReal, txtEntregaCliente.Text, devoluc, GlobalState.ReceiptHeader, GlobalState.ReceiptPrinter, GlobalState.DecimalPlaces, _companyAndYear, False, 1, Me.Check3.Checked)
                         PModelos.Enviar()
                         Me.ProgressBar1.PerformStep()
                         frEnviandoTicketBai.Visible = False
@@ -241,7 +241,7 @@ Partial Public Class frmCajaEntradas
         Dim rs As DataTableReader = GlobalState.NetConnection.ConsultaBD_DataTableReader(txt)
         If rs.Read Then
             numVenta = rs(campo)
-            Dim filas As Integer = GlobalState.NetConnection.Update_BD_Local(StringResources.Mensaje(3672), campo & StringResources.Mensaje(3699) & numVenta + 1 & StringResources.Mensaje(3555), "", False, "", False, "", "", "", -1L)
+            GlobalState.NetConnection.Update_BD_Local(StringResources.Mensaje(3672), campo & StringResources.Mensaje(3699) & numVenta + 1 & StringResources.Mensaje(3555), "", False, "", False, "", "", "", -1L)
         End If
         rs.Close()
         Return numVenta
@@ -253,7 +253,7 @@ Partial Public Class frmCajaEntradas
     ''' </summary>
     Public Sub GrabarDetalle_Factura(ByVal NumFacReal As Long)
         Dim cmd As New OleDb.OleDbCommand("INSERT INTO L_VENTA (Num_Factura_Lanzadera, linea, codigo, articulo, Cantidad, pvp, importe, codEmp) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", GlobalState.OleConnection)
-        For Each valor As Object In New Object() {NumFacReal, 1, GlobalState.TaxCode, GlobalState.TaxDescription, Val(txtCant.Text), GlobalState.SurchargeRate, CDbl(txtTotal.Text), _itemIndex}
+        For Each valor As Object In New Object() {NumFacReal, 1, GlobalState.TaxCode, GlobalState.TaxDescription, Val(txtCant.Text), GlobalState.SurchargeRate, CDbl(txtTotal.Text), _employeeCode}
             cmd.Parameters.AddWithValue("?", valor)
         Next
         cmd.ExecuteNonQuery()
@@ -279,7 +279,7 @@ Partial Public Class frmCajaEntradas
         txt = txt & StringResources.Mensaje(3823) & txtTotal.Text & StringResources.Mensaje(3555)
         total = txtTotal.Text
         txt = txt & StringResources.Mensaje(3836) & Date.Now.ToShortTimeString & StringResources.Mensaje(3555)
-        txt = txt & StringResources.Mensaje(3847) & _itemIndex & StringResources.Mensaje(3555)
+        txt = txt & StringResources.Mensaje(3847) & _employeeCode & StringResources.Mensaje(3555)
         txt = txt & StringResources.Mensaje(3880) & lblNomFPago.Tag & StringResources.Mensaje(3555)
         txt = txt & StringResources.Mensaje(3891) & Date.Now.ToShortTimeString & StringResources.Mensaje(3555)
         ' This is the tax contained in a tax-inclusive total. For example, 12.10 at 21% gives
@@ -311,9 +311,9 @@ Partial Public Class frmCajaEntradas
         Dim hora_actual As Integer
         f = Date.Now
         hora_actual = Date.Now.Hour
-        ' Single quotes in the path are doubled so that the path can sit inside a SQL string
+        ' Single quotes in the key are doubled so that the key can sit inside a SQL string
         ' literal.
-        sql = StringResources.Mensaje(4136) & Replace(_processorPath, "'", "''") & StringResources.Mensaje(3010)
+        sql = StringResources.Mensaje(4136) & Replace(_companyAndYear, "'", "''") & StringResources.Mensaje(3010)
         Dim rs As DataTableReader = GlobalState.NetConnection.ConsultaBD_DataTableReader(sql)
         If rs.Read Then
             If Not IsDBNull(rs(StringResources.Mensaje(4274))) Then

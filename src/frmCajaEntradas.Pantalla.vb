@@ -13,7 +13,7 @@ Partial Public Class frmCajaEntradas
 
         ' Configuration is loaded before the limit checker is built from the same connection,
         ' company and fiscal year.
-        GlobalState.LoadConfiguration(GlobalState.NetConnection, _processorPath)
+        GlobalState.LoadConfiguration(GlobalState.NetConnection, _companyAndYear)
         _limitChecker = New Utilidades1Net(GlobalState.NetConnection, GlobalState.CompanyCode, GlobalState.FiscalYear, _databaseName, Application.StartupPath)
 
         ' This only copies the stored print options into the four check boxes; nothing is printed
@@ -44,7 +44,7 @@ Partial Public Class frmCajaEntradas
                 Dim PuntoAviso As New Point(0, 0)
                 Dim TamanioAviso As New Size(645, 384)
                 Dim frm As New frmAvisoVeriFactu(GlobalState.OleConnection, GlobalState.CompanyCode, GlobalState.FiscalYear, "", PuntoAviso, TamanioAviso)
-                Dim result = frm.ShowDialog()
+                frm.ShowDialog()
                 GlobalState.VeriFactuEnabled = False
             End If
         End If
@@ -54,10 +54,10 @@ Partial Public Class frmCajaEntradas
 
     Public Sub ImprimirTicket()
 
-        _itemsPerEntry = 1
-        _itemsPerLinen = 1
+        _consumptionTickets = 1
+        _cloakroomTickets = 1
 
-        Dim Sql As String = "SELECT PARA01,PARA02,PARA03,PARA04 FROM PARAMETROS_APLICACION WHERE PARA00=" + _processorPath + ""
+        Dim Sql As String = "SELECT PARA01,PARA02,PARA03,PARA04 FROM PARAMETROS_APLICACION WHERE PARA00=" + _companyAndYear + ""
         Dim dr As DataTableReader = GlobalState.NetConnection.ConsultaBD_DataTableReader(Sql)
         ' With no parameter row, the check boxes keep the state they already had.
         If dr.Read Then
@@ -106,9 +106,6 @@ Partial Public Class frmCajaEntradas
             Exit Sub
         End If
 
-        Dim Pto As New Point(Me.Left + 4, Me.Top + 24)
-        Dim Size As Size = Me.Size
-
         Dim frm1 As New frmEmpleados
         Dim Result As DialogResult = frm1.ShowDialog()
 
@@ -143,14 +140,14 @@ Partial Public Class frmCajaEntradas
             Dim inicialApellido As String = CStr(If(Empleado.Category.Length > 0, Empleado.Category.Substring(0, 1), "A"))
             lbl_Empleado.Text = Empleado.Description & " " & inicialApellido
             ' Code must convert to an integer or CInt throws.
-            _itemIndex = CInt(Empleado.Code)
+            _employeeCode = CInt(Empleado.Code)
 
         End If
     End Sub
     Private Sub LoadPaymentMethods()
 
         Dim i As Integer = 1
-        _pendingItems = New List(Of Object)
+        _paymentPanels = New List(Of Object)
         Dim ColorFooter As Color
 
         Dim ordenColores As Integer = 0
@@ -173,20 +170,20 @@ Partial Public Class frmCajaEntradas
                 ColorFooter = GlobalState.GetPaletteColor(ii)
             End If
 
-            objFPago = GlobalState.CreateButtonPanel(objDatos, "fpago" & i & "-" & objDatos.Description, CStr(IIf(IsDBNull(drFP.Item("DESCRIPCION_LARGA")), "", drFP.Item("DESCRIPCION_LARGA"))), _colorizer.ObtenerColor_MarcoBoton, _baseColor, ColorFooter, "", False, 9, FontStyle.Regular, False, False)
+            objFPago = GlobalState.CreateButtonPanel(objDatos, "fpago" & i & "-" & objDatos.Description, CStr(IIf(IsDBNull(drFP.Item("DESCRIPCION_LARGA")), "", drFP.Item("DESCRIPCION_LARGA"))), _colorizer.ObtenerColor_MarcoBoton, _textColor, ColorFooter, "", False, 9, FontStyle.Regular, False, False)
             i += 1
 
             AddHandler objFPago.ClickBoton, AddressOf OnPaymentMethodSelected
-            _pendingItems.Add(objFPago)
+            _paymentPanels.Add(objFPago)
             ordenColores = ordenColores + 1
         End While
         drFP.Close()
 
-        PanelFormasPago.MostrarLista(_pendingItems)
+        PanelFormasPago.MostrarLista(_paymentPanels)
 
         ' Cash is shown as the default method with tag 2 without running the selection handler, so
         ' the amount handed over is not copied here.
-        If _pendingItems.Count > 0 Then
+        If _paymentPanels.Count > 0 Then
             lblNomFPago.Visible = True
             lblNomFPago.Text = "Efectivo"
             lblNomFPago.Tag = 2
@@ -203,21 +200,19 @@ Partial Public Class frmCajaEntradas
             Else
                 txtEntregaCliente.Focus()
             End If
-            _statusText = lblNomFPago.Text
+            _paymentMethodName = lblNomFPago.Text
         End If
 
     End Sub
     Private Sub OnPaymentMethodSelected(ByVal sender As Object, ByVal objDatos As PanelTactil2017.ObjetoPanel)
-        Dim objteclaP As New PanelTactil2017.ObjetoPanel
-        objteclaP = objDatos
         Dim ValorTag As String
         Dim objDato As GlobalState.TaggedItem
         ' A button with no value is treated as code 1 and blanks the method name.
-        If objteclaP.Valor Is Nothing Then
+        If objDatos.Valor Is Nothing Then
             ValorTag = "1"
             lblNomFPago.Text = ""
         Else
-            objDato = DirectCast(objteclaP.Valor, GlobalState.TaggedItem)
+            objDato = DirectCast(objDatos.Valor, GlobalState.TaggedItem)
             ValorTag = objDato.Code
             lblNomFPago.Text = objDato.Description
         End If
@@ -252,10 +247,10 @@ Partial Public Class frmCajaEntradas
 
             End If
         End If
-        _statusText = lblNomFPago.Text
+        _paymentMethodName = lblNomFPago.Text
     End Sub
 
-    Private Sub OnQuantityChanged(sender As Object, e As EventArgs) Handles cmdAceptar.Click
+    Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
 
         ' An empty quantity gives a zero total and no payment buttons.
         If txtCant.Text = "" Then
@@ -311,19 +306,19 @@ Partial Public Class frmCajaEntradas
 
     ' Consumption and cloakroom tickets that CerrarVenta prints per entry: 1, 2 or 3.
     Private Sub cmdCons_Click(sender As Object, e As EventArgs) Handles cmdCons1.Click, cmdCons2.Click, cmdCons3.Click
-        _itemsPerEntry = CInt(DirectCast(sender, Button).Text)
+        _consumptionTickets = CInt(DirectCast(sender, Button).Text)
     End Sub
 
     Private Sub cmdRop_Click(sender As Object, e As EventArgs) Handles cmdRop1.Click, cmdRop2.Click, cmdRop3.Click
-        _itemsPerLinen = CInt(DirectCast(sender, Button).Text)
+        _cloakroomTickets = CInt(DirectCast(sender, Button).Text)
     End Sub
 
     Private Sub tmrResalto_Tick(sender As Object, e As EventArgs) Handles tmrResalto.Tick
         Dim consumos() As Button = {cmdCons1, cmdCons2, cmdCons3}
         Dim roperos() As Button = {cmdRop1, cmdRop2, cmdRop3}
         For i As Integer = 0 To 2
-            consumos(i).BackColor = If(i + 1 = _itemsPerEntry, color_resalto, color_boton)
-            roperos(i).BackColor = If(i + 1 = _itemsPerLinen, color_resalto, color_boton)
+            consumos(i).BackColor = If(i + 1 = _consumptionTickets, color_resalto, color_boton)
+            roperos(i).BackColor = If(i + 1 = _cloakroomTickets, color_resalto, color_boton)
         Next
     End Sub
 
@@ -341,13 +336,13 @@ Partial Public Class frmCajaEntradas
         Dim Tecleo As Integer
         Dim Valor As Char
 
-        If _hiddenTextBox IsNot Nothing Then
+        If _keypadTextBox IsNot Nothing Then
             ' After SelectAll on focus, the first key replaces the whole text instead of
             ' appending.
-            If _hiddenTextBox.SelectionLength = _hiddenTextBox.Text.Length Then
-                _hiddenTextBox.Text = ""
+            If _keypadTextBox.SelectionLength = _keypadTextBox.Text.Length Then
+                _keypadTextBox.Text = ""
             End If
-            _hiddenTextBox.SelectionStart = _hiddenTextBox.Text.Length
+            _keypadTextBox.SelectionStart = _keypadTextBox.Text.Length
 
 
             Dim objTecla As Button = DirectCast(tecla, Button)
@@ -365,9 +360,9 @@ Partial Public Class frmCajaEntradas
                 Valor = obj
                 ' The amount box takes decimals up to DecimalPlaces; the quantity box takes digits
                 ' only; any other box takes the tag unfiltered.
-                Select Case _hiddenTextBox.Name
+                Select Case _keypadTextBox.Name
                     Case "txtEntregaCliente"
-                        Valor = cp.textoNumerico(objTecla.Tag, _hiddenTextBox, GlobalState.DecimalPlaces)
+                        Valor = cp.textoNumerico(objTecla.Tag, _keypadTextBox, GlobalState.DecimalPlaces)
                     Case "txtCant"
                         Valor = cp.textoSoloNumeros(objTecla.Tag)
                 End Select
@@ -376,12 +371,12 @@ Partial Public Class frmCajaEntradas
 
             ' Errors while editing the text are ignored until On Error GoTo 0.
             On Error Resume Next
-            If _hiddenTextBox.ReadOnly = False Then
+            If _keypadTextBox.ReadOnly = False Then
                 ' Back removes the last character only when there is one; Enter adds nothing.
-                If Tecleo = System.Windows.Forms.Keys.Back And Len(_hiddenTextBox.Text) > 0 Then
-                    _hiddenTextBox.Text = _hiddenTextBox.Text.Substring(0, Len(_hiddenTextBox.Text) - 1)
+                If Tecleo = System.Windows.Forms.Keys.Back And Len(_keypadTextBox.Text) > 0 Then
+                    _keypadTextBox.Text = _keypadTextBox.Text.Substring(0, Len(_keypadTextBox.Text) - 1)
                 ElseIf Tecleo <> System.Windows.Forms.Keys.Back And Tecleo <> System.Windows.Forms.Keys.Enter Then
-                    _hiddenTextBox.Text = _hiddenTextBox.Text & Chr(Tecleo)
+                    _keypadTextBox.Text = _keypadTextBox.Text & Chr(Tecleo)
                 End If
 
             End If
@@ -392,12 +387,12 @@ Partial Public Class frmCajaEntradas
 
         ' The last box to get focus is the keypad target; the keypad does nothing until a box has
         ' had focus.
-        Me._hiddenTextBox = CType(sender, TextBox)
-        _hiddenTextBox.BackColor = _colorizer.ObtenerColor_Foco()
-        _hiddenTextBox.SelectAll()
+        Me._keypadTextBox = CType(sender, TextBox)
+        _keypadTextBox.BackColor = _colorizer.ObtenerColor_Foco()
+        _keypadTextBox.SelectAll()
 
     End Sub
-    Private Sub ApplyButtonColor(sender As Object, e As EventArgs) Handles txtEntregaCliente.LostFocus
+    Private Sub txtEntregaCliente_LostFocus(sender As Object, e As EventArgs) Handles txtEntregaCliente.LostFocus
         ' Only the amount box gets its normal colour back when it loses focus.
         sender.BackColor = _colorizer.ObtenercolorTextBox()
     End Sub

@@ -10,11 +10,11 @@ Partial Public Class frmCajaEntradas
 #Region "declaraciones"
     Dim _colorizer As UtilidadesNet.ColorearNet
     Dim _savedWidth As Double
-    Dim _deliveredAmount As Double
+    Dim _savedHeight As Double
     Dim _currentLanguage As String
-    Dim _processorPath As String
+    Dim _companyAndYear As String
     Dim _databaseName As String
-    Dim _baseColor As Color
+    Dim _textColor As Color
     Public color_padre, color_resalto, color_boton, color_marcoboton, color_hijo, color_letra, color_cajatexto, color_foco As Color
 #End Region
 
@@ -22,7 +22,7 @@ Partial Public Class frmCajaEntradas
 
     ''' <summary>
     ''' The order matters: the connection, company code and fiscal year go into GlobalState first,
-    ''' because the wrapper, colorizer, resizer and path below read them from there. These are
+    ''' because the wrapper, colorizer, resizer and key below read them from there. These are
     ''' shared values, so creating this form replaces them for the whole program.
     ''' </summary>
     Public Sub New(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal idiomaTrad As String)
@@ -37,10 +37,10 @@ Partial Public Class frmCajaEntradas
         GlobalState.Resizer = New UtilidadesNet.RedimensionarNet(GlobalState.OleConnection, GlobalState.CompanyCode, GlobalState.FiscalYear)
         Me._currentLanguage = idiomaTrad
         ' The two values are joined with no separator, for example "A" and "P1" give "AP1".
-        _processorPath = GlobalState.CompanyCode & GlobalState.FiscalYear
+        _companyAndYear = GlobalState.CompanyCode & GlobalState.FiscalYear
         AbroConexionInformes()
         _databaseName = obtenerNombreBD()
-        ' This is called last, after the connection, colours, resizer, path, database name and
+        ' This is called last, after the connection, colours, resizer, key, database name and
         ' language are all set.
         lanzarPrincipal()
     End Sub
@@ -48,7 +48,7 @@ Partial Public Class frmCajaEntradas
     Public Sub New()
         MyBase.New()
 
-        ' This runs first because the connection, resizer, colorizer and path below all read
+        ' This runs first because the connection, resizer, colorizer and key below all read
         ' GlobalState.CompanyCode and GlobalState.FiscalYear.
         ObtenerDisco_Procesador(GlobalState.CompanyCode, GlobalState.FiscalYear)
         GlobalState.NetConnection = UtilidadesNet.ConexionNet.AbrirConexion()
@@ -57,7 +57,7 @@ Partial Public Class frmCajaEntradas
         GlobalState.OleConnection = GlobalState.NetConnection._conexion
         GlobalState.Resizer = New UtilidadesNet.RedimensionarNet(GlobalState.OleConnection, GlobalState.CompanyCode, GlobalState.FiscalYear)
         _colorizer = New UtilidadesNet.ColorearNet(GlobalState.OleConnection, GlobalState.CompanyCode, GlobalState.FiscalYear, Reflection.Assembly.GetExecutingAssembly.GetName().Name & "." & Me.GetType().ToString)
-        _processorPath = GlobalState.CompanyCode & GlobalState.FiscalYear
+        _companyAndYear = GlobalState.CompanyCode & GlobalState.FiscalYear
         AbroConexionInformes()
         _databaseName = obtenerNombreBD()
         ' "ESP" stays the language when Parametros returns no rows.
@@ -107,12 +107,12 @@ Partial Public Class frmCajaEntradas
     Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
     Friend WithEvents Label21 As System.Windows.Forms.Label
     Dim _limitChecker As UtilidadesNet.Utilidades1Net
-    Private _pendingItems As List(Of Object)
+    Private _paymentPanels As List(Of Object)
     Friend WithEvents objFPago As PanelTactil2017.ObjetoPanel
-    Dim _statusText As String
-    Private _hiddenTextBox As TextBox
-    Dim _itemsPerEntry, _itemsPerLinen As Integer
-    Dim _itemIndex As Integer
+    Dim _paymentMethodName As String
+    Private _keypadTextBox As TextBox
+    Dim _consumptionTickets, _cloakroomTickets As Integer
+    Dim _employeeCode As Integer
 
 #End Region
 

@@ -133,7 +133,7 @@ Public Class CajaTests
         Pulsar(caja.cmdRop3)
         Lanzar(caja.tmrResalto, "OnTick", EventArgs.Empty)
 
-        Assert.Equal({2, 3}, {Campo(caja, "_itemsPerEntry"), Campo(caja, "_itemsPerLinen")})
+        Assert.Equal({2, 3}, {Campo(caja, "_consumptionTickets"), Campo(caja, "_cloakroomTickets")})
         Assert.Equal({caja.color_boton, caja.color_resalto, caja.color_boton}, {caja.cmdCons1.BackColor, caja.cmdCons2.BackColor, caja.cmdCons3.BackColor})
         Assert.Equal({caja.color_boton, caja.color_boton, caja.color_resalto}, {caja.cmdRop1.BackColor, caja.cmdRop2.BackColor, caja.cmdRop3.BackColor})
     End Sub
