@@ -126,7 +126,7 @@ Partial Public Class frmCajaEntradas
             Dim cantidad As Integer = Val(txtCant.Text)
             For cont = 1 To cantidad
                 For con As Integer = 1 To _consumptionTickets
-                    impresora.ImpresionEntrada(GlobalState.LastSequence, GlobalState.CurrentSaleNumber, GlobalState.TaxDescription)
+                    impresora.ImpresionEntrada(GlobalState.LastSequence, GlobalState.CurrentSaleNumber, GlobalState.EntryName)
                 Next
             Next
 
@@ -135,7 +135,7 @@ Partial Public Class frmCajaEntradas
             Dim cantidad As Integer = Val(txtCant.Text)
             For cont = 1 To cantidad
                 For con As Integer = 1 To _cloakroomTickets
-                    impresora.ImpresionRopero(GlobalState.LastSequence, GlobalState.CurrentSaleNumber, GlobalState.TaxDescription)
+                    impresora.ImpresionRopero(GlobalState.LastSequence, GlobalState.CurrentSaleNumber, GlobalState.EntryName)
                 Next
             Next
         End If
@@ -253,7 +253,7 @@ Partial Public Class frmCajaEntradas
     ''' </summary>
     Public Sub GrabarDetalle_Factura(ByVal NumFacReal As Long)
         Dim cmd As New OleDb.OleDbCommand("INSERT INTO L_VENTA (Num_Factura_Lanzadera, linea, codigo, articulo, Cantidad, pvp, importe, codEmp) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", GlobalState.OleConnection)
-        For Each valor As Object In New Object() {NumFacReal, 1, GlobalState.TaxCode, GlobalState.TaxDescription, Val(txtCant.Text), GlobalState.SurchargeRate, CDbl(txtTotal.Text), _employeeCode}
+        For Each valor As Object In New Object() {NumFacReal, 1, GlobalState.EntryCode, GlobalState.EntryName, Val(txtCant.Text), GlobalState.EntryPrice, CDbl(txtTotal.Text), _employeeCode}
             cmd.Parameters.AddWithValue("?", valor)
         Next
         cmd.ExecuteNonQuery()

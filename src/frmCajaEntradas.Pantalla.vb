@@ -22,8 +22,8 @@ Partial Public Class frmCajaEntradas
 
         pantallaInicial()
 
-        ' A tax code of -1 opens the price change screen before any sale can start.
-        If GlobalState.TaxCode = -1 Then cmdCambiaPrecio_Click(cmdCambiaPrecio, Nothing)
+        ' An entry code of -1 opens the price change screen before any sale can start.
+        If GlobalState.EntryCode = -1 Then cmdCambiaPrecio_Click(cmdCambiaPrecio, Nothing)
 
         If GlobalState.TicketBaiEnabled = True Then
             ' Any one empty certificate or company field shows the notice and switches TicketBAI
@@ -258,12 +258,12 @@ Partial Public Class frmCajaEntradas
             Exit Sub
         End If
 
-        ' The total is SurchargeRate times quantity, for example 4.5 × 3 with 2 decimals gives
+        ' The total is EntryPrice times quantity, for example 4.5 × 3 with 2 decimals gives
         ' 13.50.
-        txtTotal.Text = FormatNumber(GlobalState.SurchargeRate * CDbl(txtCant.Text), GlobalState.DecimalPlaces, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+        txtTotal.Text = FormatNumber(GlobalState.EntryPrice * CDbl(txtCant.Text), GlobalState.DecimalPlaces, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
 
         ' The amount handed over starts equal to the total, so the change starts at zero.
-        txtEntregaCliente.Text = FormatNumber(GlobalState.SurchargeRate * CDbl(txtCant.Text), GlobalState.DecimalPlaces, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+        txtEntregaCliente.Text = FormatNumber(GlobalState.EntryPrice * CDbl(txtCant.Text), GlobalState.DecimalPlaces, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
         frmTotal.Visible = True
         LoadPaymentMethods()
 
@@ -275,7 +275,7 @@ Partial Public Class frmCajaEntradas
     ''' payment method yet. The previous sale's panel stays as it is.
     ''' </summary>
     Public Sub pantallaInicial()
-        Label1.Text = GlobalState.TaxDescription
+        Label1.Text = GlobalState.EntryName
         txtCant.Text = ""
         txtTotal.Text = "0"
         txtEntregaCliente.Text = ""

@@ -120,7 +120,7 @@ Public Class frmSelEntradas
 
             grid.Rows(iFila).Cells("iva").Value = Reader("iva")
 
-            If GlobalState.TaxCode = Reader("codigo") Then
+            If GlobalState.EntryCode = Reader("codigo") Then
 
                 marcarPrecioSeleccionado(iFila)
             End If
@@ -149,9 +149,9 @@ Public Class frmSelEntradas
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
         'Paso los valores al modulo para que los del punto de venta consigan la informacion
         GlobalState.TaxRate = lblIva.Text
-        GlobalState.TaxCode = lblCod.Text
-        GlobalState.TaxDescription = lblNombre.Text
-        GlobalState.SurchargeRate = lblImporte.Text
+        GlobalState.EntryCode = lblCod.Text
+        GlobalState.EntryName = lblNombre.Text
+        GlobalState.EntryPrice = lblImporte.Text
         GuardoEntrada()
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()

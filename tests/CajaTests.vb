@@ -14,7 +14,7 @@ Public Class CajaTests
         caja.ImprimirTicket()
         Assert.Equal({True, False, True, False}, {caja.Check1.Checked, caja.Check2.Checked, caja.Check3.Checked, caja.Check4.Checked})
 
-        GlobalState.TaxDescription = "Adulto"
+        GlobalState.EntryName = "Adulto"
         caja.txtCant.Text = "3"
         caja.txtTotal.Text = "13.50"
         caja.txtEntregaCliente.Text = "20"
@@ -77,7 +77,7 @@ Public Class CajaTests
         For Each fila As String In {"4, '2', 'Efectivo', 'B'", "29, '3', 'Tarjeta', 'A'", "68, '5', 'Vale', 'C'", "7, '6', 'Cheque', '0'"}
             Bd().GrabacionBD("INSERT INTO FORMAS_PAGO (IDFORMA_PAGO, CAJA_ROI, DESCRIPCION_CORTA, ORDEN_PAGO_CARACTER) VALUES (" & fila & ")")
         Next
-        GlobalState.SurchargeRate = 4.5
+        GlobalState.EntryPrice = 4.5
         GlobalState.DecimalPlaces = 2
         Dim caja As frmCajaEntradas = NuevaCaja()
         caja.txtCant.Text = "3"

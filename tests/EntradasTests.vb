@@ -16,7 +16,7 @@ Public Class EntradasTests
     <Fact>
     Public Sub Lista_MarcaLaEntradaElegidaYBorrarQuitaLaDeSuFila()
         Dim ventana As frmSelEntradas = VentanaConDosEntradas()
-        GlobalState.TaxCode = "2"
+        GlobalState.EntryCode = "2"
 
         Lanzar(ventana, "OnLoad", EventArgs.Empty)
         Assert.Equal({"Adulto", "Niño"}, ventana.grid.Rows.Cast(Of DataGridViewRow).Select(Function(f) f.Cells("nombre").Value))
@@ -31,7 +31,7 @@ Public Class EntradasTests
     Public Sub Elegir_DesdeCambiaPrecioPasaPrecioImpuestoCodigoYNombreAntesDeSuGuardadoOculto()
         VentanaConDosEntradas()
         Dim caja As frmCajaEntradas = NuevaCaja()
-        GlobalState.TaxCode = "1"
+        GlobalState.EntryCode = "1"
 
         Dim ventanas As List(Of Form) = CerrarModales(Sub() Pulsar(caja.cmdCambiaPrecio),
                                                       Sub(f)
@@ -41,8 +41,8 @@ Public Class EntradasTests
                                                       End Sub)
 
         Assert.IsType(Of frmSelEntradas)(Assert.Single(ventanas))
-        Assert.Equal({"2", "Niño"}, {GlobalState.TaxCode, GlobalState.TaxDescription})
-        Assert.Equal({2.0, 10.0}, {GlobalState.SurchargeRate, GlobalState.TaxRate})
+        Assert.Equal({"2", "Niño"}, {GlobalState.EntryCode, GlobalState.EntryName})
+        Assert.Equal({2.0, 10.0}, {GlobalState.EntryPrice, GlobalState.TaxRate})
         Assert.Contains("GuardoEntrada", Assert.Single(Errores).StackTrace)
     End Sub
 

@@ -5,7 +5,7 @@ Imports UtilidadesNet
 
 Namespace Global.AppCore
 ''' <summary>
-''' Fields here are shared by every caller in the process; LoadConfiguration fills the tax,
+''' Fields here are shared by every caller in the process; LoadConfiguration fills the entry,
 ''' settings, series, receipt and fiscal ones.
 ''' </summary>
 Module GlobalState
@@ -62,9 +62,9 @@ Module GlobalState
     Public SelectionColor As Color
     Public ButtonItems As List(Of Object)
     Public TaxRate As Double
-    Public TaxCode As String
-    Public TaxDescription As String
-    Public SurchargeRate As Double
+    Public EntryCode As String
+    Public EntryName As String
+    Public EntryPrice As Double
     Public Const DefaultLanguage As String = "CASTELLANO"
     Public NoSelection As Long = -1L
     Public IsDebug As Boolean = False
@@ -82,7 +82,7 @@ Module GlobalState
 #Region "CONFIGURACION"
 
     ''' <summary>
-    ''' Loads tax data, general settings, the active series, sale numbering and fiscal reporting
+    ''' Loads the chosen entry, general settings, the active series, sale numbering and fiscal reporting
     ''' state into the shared fields, in that order.
     ''' </summary>
     Public Sub LoadConfiguration(ByVal pConexion As ConexionNet, ByVal strFich As String)
@@ -90,7 +90,7 @@ Module GlobalState
         strFich = CompanyCode & FiscalYear
         ' Reads through the shared NetConnection, not pConexion, so NetConnection must be set
         ' before configuration loads.
-        LoadTaxData()
+        LoadEntry()
 
         Dim strSQL As String = StringResources.GetString(10901)
         Dim _DataTableReader As DataTableReader = pConexion.ConsultaBD_DataTableReader(strSQL)
@@ -142,22 +142,22 @@ Module GlobalState
         _DataTableReader.Close()
     End Sub
 
-    Public Sub LoadTaxData()
+    Public Sub LoadEntry()
         Dim strSQL As String = StringResources.GetString(11192)
         Dim _DataTableReader As DataTableReader = NetConnection.ConsultaBD_DataTableReader(strSQL)
         If _DataTableReader.Read Then
             ' CDbl and CStr throw on DBNull, so these four columns must be non-null whenever a row
             ' exists.
             TaxRate = CDbl(_DataTableReader.Item(StringResources.GetString(8282)))
-            TaxCode = CStr(_DataTableReader.Item(StringResources.GetString(3347)))
-            TaxDescription = CStr(_DataTableReader.Item(StringResources.GetString(3360)))
-            SurchargeRate = CDbl(_DataTableReader.Item(StringResources.GetString(8205)))
+            EntryCode = CStr(_DataTableReader.Item(StringResources.GetString(3347)))
+            EntryName = CStr(_DataTableReader.Item(StringResources.GetString(3360)))
+            EntryPrice = CDbl(_DataTableReader.Item(StringResources.GetString(8205)))
         Else
-            ' With no tax row, both rates are zero and TaxCode holds "-1".
+            ' With no entry row, the price and the rate are zero and EntryCode holds "-1".
             TaxRate = 0
-            TaxCode = CStr(-1)
-            TaxDescription = ""
-            SurchargeRate = 0
+            EntryCode = CStr(-1)
+            EntryName = ""
+            EntryPrice = 0
         End If
         _DataTableReader.Close()
     End Sub
