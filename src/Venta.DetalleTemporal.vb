@@ -10,7 +10,7 @@ Partial Public Class Venta
         Dim dt_det As DataTableReader = bd.ConsultaBD_DataTableReader(sentencia)
         While dt_det.Read
 
-            Dim num_fila As Integer = grid.Rows.Add()
+            grid.Rows.Add()
             Dim fila As Integer = grid.Rows.Count - 1
 
             grid.Rows(fila).Cells(StringResources.GetString(15540)).Value = dt_det(StringResources.GetString(3347))
@@ -58,7 +58,6 @@ Partial Public Class Venta
     Public Sub GrabarDetalleFacturaTemp(ByVal bd As ConexionNet, ByVal filaGrid As DataGridViewRow, ByVal nuevo As Boolean)
 
         Dim sentencia As String = ""
-        Dim returnd As Integer
 
 
         sentencia = StringResources.GetString(4320) & GlobalState.NoSelection & StringResources.GetString(3555)
@@ -91,7 +90,7 @@ Partial Public Class Venta
 
             bd.Insert_BD_Local(StringResources.GetString(19314), sentencia, _terminalCode, IsPosted, "")
         Else
-            returnd = bd.Update_BD_Local(StringResources.GetString(19314), sentencia, _terminalCode, IsPosted, StringResources.GetString(19355) & GlobalState.NoSelection & StringResources.GetString(14992) & filaGrid.Cells(StringResources.GetString(15596)).Value, False, "", "", "", -1L)
+            bd.Update_BD_Local(StringResources.GetString(19314), sentencia, _terminalCode, IsPosted, StringResources.GetString(19355) & GlobalState.NoSelection & StringResources.GetString(14992) & filaGrid.Cells(StringResources.GetString(15596)).Value, False, "", "", "", -1L)
         End If
 
     End Sub

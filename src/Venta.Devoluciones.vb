@@ -97,7 +97,7 @@ Partial Public Class Venta
     Public Sub PasoDetallesANuevaVenta(numVentaAnterior As Long, NumVenta As Long)
         Dim cadUp = "NumVenta=" & NumVenta & ";"
         ' Every DetallesVenta line of the previous sale is renumbered, with no terminal filter.
-        Dim dr = GlobalState.NetConnection.Update_BD_Local("DetallesVenta", cadUp, "", False, "Where NumVenta=" & numVentaAnterior)
+        GlobalState.NetConnection.Update_BD_Local("DetallesVenta", cadUp, "", False, "Where NumVenta=" & numVentaAnterior)
     End Sub
 
     ''' <summary>
@@ -136,7 +136,7 @@ Partial Public Class Venta
     ''' <remarks>La venta debe estar en las lineas de ventas</remarks>
     Public Sub VentaConDinDeposito(bd As ConexionNet, numFactura As Long, ValorConsumoDinDeposito As Double)
         ' Encargo is replaced with the given value, not added to the existing amount.
-        Dim dr = bd.Update_BD_Local("facturas", "Encargo=" & ValorConsumoDinDeposito & ";", _terminalCode, IsPosted, "where numfactura=" & numFactura)
+        bd.Update_BD_Local("facturas", "Encargo=" & ValorConsumoDinDeposito & ";", _terminalCode, IsPosted, "where numfactura=" & numFactura)
     End Sub
 
     ''' <summary>
@@ -150,11 +150,9 @@ Partial Public Class Venta
         ' The default format emits a quoted yyyyMMdd literal, and the backslashes make Format copy
         ' the quote characters as they are.
         Dim busqueda As String = "\'yyyyMMdd\'"
-        Dim cadBusqueda As Boolean = False
         ' Connection strings containing "access" or "tattelecom" (any case) switch to the
         ' #MM/dd/yyyy# date literal form.
         If LCase(GlobalState.NetConnection._conexion.ConnectionString).Contains("access") Or LCase(GlobalState.NetConnection._conexion.ConnectionString).Contains("tattelecom") Then
-            cadBusqueda = True
             busqueda = "\#MM\/dd\/yyyy\#"
         End If
         ' Both dates are rendered with the literal format chosen above. The "&" characters are

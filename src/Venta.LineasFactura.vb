@@ -95,7 +95,7 @@ Partial Public Class Venta
             consultaActualizarNumeros &= "ImporteUltImpuestoEquivalencia='" & IIf(IsDBNull(drGrosor.Item("IvaRecargoEquivalencia")), 0, drGrosor.Item("IvaRecargoEquivalencia")) & "',"
             consultaActualizarNumeros &= "ImporteUltimoDescuento='" & IIf(IsDBNull(drGrosor.Item("Descuento")), 0, drGrosor.Item("Descuento")) & "',"
 
-            Dim l = conexion.Update_BD_Local("VentasTemp", consultaActualizarNumeros, "", False, "codVenta=" & codVenta, False, "", "", "", -1)
+            conexion.Update_BD_Local("VentasTemp", consultaActualizarNumeros, "", False, "codVenta=" & codVenta, False, "", "", "", -1)
             ' The text box receives the summed base, not the summed IVA.
             txtIva.Text = FormatNumber(IIf(IsDBNull(drGrosor.Item("Base")), 0, drGrosor.Item("Base")), GlobalState.DecimalPlaces)
             txtIva.Tag = (FormatNumber(IIf(IsDBNull(drGrosor.Item("Base")), 0, drGrosor.Item("Base")), GlobalState.DecimalPlaces))
@@ -113,7 +113,7 @@ Partial Public Class Venta
         End While
         Return empleados
     End Function
-    Private Sub InsertLogEntry(ByVal descripcion As String, ByVal codArticulo As String, ByVal precio As Double,
+    Private Sub GrabarLineaVentaTemp(ByVal descripcion As String, ByVal codArticulo As String, ByVal precio As Double,
                                ByVal codVenta As Long, ByVal serieHistorico As Boolean)
         Dim consultaGrabacionVenta As String = ""
         consultaGrabacionVenta &= "descripcion='" & Replace(descripcion, "'", "''") & "',"
@@ -137,30 +137,30 @@ Partial Public Class Venta
     ''' the child's cantidad, e.g. 2 parents with cantidad 3 deduct 6 units. numLinea is advanced
     ''' once per line written.
     ''' </summary>
-    Private Sub SaveNestedDetails(ByVal codArticulo As String, ByVal cantidad As Double, ByVal importe As String, ByRef numLinea As Integer)
+    Private Sub ActualizarStockConComponentes(ByVal codArticulo As String, ByVal cantidad As Double, ByVal importe As String, ByRef numLinea As Integer)
         If HasChildRecords(codArticulo) Then
-            UpdateDetailRecord(codArticulo, cantidad, False, CDbl(importe), numLinea, -1)
+            ActualizarStockArticulo(codArticulo, cantidad, False, CDbl(importe), numLinea, -1)
             numLinea += 1
 
             Dim dr As DataTableReader = GlobalState.NetConnection.ConsultaBD_DataTableReader("SELECT * FROM articulos WHERE codArticuloPadre=" & CLng(codArticulo))
             While dr.Read
-                UpdateDetailRecord(CStr(dr.Item("codArticulo")), CDbl(cantidad * dr.Item("cantidad")), True, CDbl(importe), numLinea, CLng(codArticulo))
+                ActualizarStockArticulo(CStr(dr.Item("codArticulo")), CDbl(cantidad * dr.Item("cantidad")), True, CDbl(importe), numLinea, CLng(codArticulo))
                 numLinea += 1
             End While
         Else
-            UpdateDetailRecord(codArticulo, cantidad, False, CDbl(importe), numLinea, -1)
+            ActualizarStockArticulo(codArticulo, cantidad, False, CDbl(importe), numLinea, -1)
             numLinea += 1
         End If
     End Sub
 
-    Private Sub UpdateDetailRecord(ByVal codArticulo As String, ByVal cantidad As Double, ByVal esComponente As Boolean, ByVal importe As Double, ByVal numLinea As Integer, ByVal codArticuloPadre As Long)
+    Private Sub ActualizarStockArticulo(ByVal codArticulo As String, ByVal cantidad As Double, ByVal esComponente As Boolean, ByVal importe As Double, ByVal numLinea As Integer, ByVal codArticuloPadre As Long)
         Dim consultaStock As String = ""
         ' The new values are built from the current stored values, so this is a read followed by a
         ' separate write.
         consultaStock &= "unidadesVendidas='" & CStr(GetSoldUnits(GlobalState.NetConnection, codArticulo) + cantidad) & "',"
         consultaStock &= "existencias='" & CStr(GetStockUnits(GlobalState.NetConnection, codArticulo) - cantidad) & "',"
 
-        Dim resultado As Integer = GlobalState.NetConnection.Update_BD_Local("articulos", consultaStock, CStr(IsPosted), IsPosted, "codArticulo=" & CLng(codArticulo), False, "", "", "", -1)
+        GlobalState.NetConnection.Update_BD_Local("articulos", consultaStock, CStr(IsPosted), IsPosted, "codArticulo=" & CLng(codArticulo), False, "", "", "", -1)
     End Sub
 
     ''' <summary>The article's units sold so far; 0 when it has none or no row.</summary>
@@ -185,12 +185,9 @@ Partial Public Class Venta
 
         Dim formato = "dd/MM/yyyy"
 
-        Dim gSoloVersionCliente As Boolean = False
-
         ' For these connection strings the date is compared with a two-digit year; the format must
         ' match how fecha is stored or no rows match.
         If LCase(GlobalState.NetConnection._conexion.ConnectionString).Contains("jaltenor") Or LCase(GlobalState.NetConnection._conexion.ConnectionString).Contains("glasses") Then
-            gSoloVersionCliente = True
             formato = "dd/MM/yy"
 
         End If
@@ -229,7 +226,7 @@ Partial Public Class Venta
     ''' <summary>
     ''' False when a return (devolucion = 1) already points to this sale number in this shop.
     ''' </summary>
-    Private Function IsUniqueCombination(ByVal conexion As ConexionNet, ByVal numVenta As Long, ByVal tiendaVenta As Long) As Boolean
+    Private Function NoTieneDevolucion(ByVal conexion As ConexionNet, ByVal numVenta As Long, ByVal tiendaVenta As Long) As Boolean
         Dim devuelto As Boolean = True
 
         Dim dr As DataTableReader = conexion.ConsultaBD_DataTableReader("SELECT * from ventas where codVentaDev = " & numVenta & " And numeroTienda = " & tiendaVenta & " And devolucion = 1")
@@ -243,7 +240,7 @@ Partial Public Class Venta
     ''' <summary>
     ''' False when a device sale (ventaAparato = 1) already points to this sale number in this shop.
     ''' </summary>
-    Private Function IsPairAvailable(ByVal numVenta As Long, ByVal tiendaVenta As Long) As Boolean
+    Private Function NoTieneVentaAparato(ByVal numVenta As Long, ByVal tiendaVenta As Long) As Boolean
         Dim devuelto As Boolean = True
 
         Dim dr As DataTableReader = GlobalState.NetConnection.ConsultaBD_DataTableReader("SELECT * from ventas where codVentaAparato = " & numVenta & " And numeroTienda = " & tiendaVenta & " And ventaAparato = 1")

@@ -3,12 +3,12 @@ Imports UtilidadesNet
 Partial Public Class Venta
 
 Public Sub CrearReferencia_Modificacion(ByVal bd As ConexionNet, ByVal numeroOrigen As String, ByVal numerodestino As String, ByVal fechaventa As String)
-        Dim secuencia1 As Integer = bd.GrabacionBD("INSERT INTO FACTURAS_MODIFICACION(IBMFACTURAS_MODIFICACION,NBMFACTURAS_MODIFICACION,EBMFACTURAS_MODIFICACION) VALUES ( '" & Replace(numeroOrigen, "'", "''") & "','" & Replace(numerodestino, "'", "''") & "', '" & AppCore.GlobalState.ActiveSeries & "')")
-        Dim secuencia As Integer = bd.GrabacionBD("INSERT INTO VENTAS_MODIFICACION(OBMVENTAS_MODIFICACION,FBMVENTAS_MODIFICACION,EBMVENTAS_MODIFICACION) VALUES('" & Replace(numeroOrigen, "'", "''") & "','" & Replace(fechaventa, "'", "''") & "', '" & AppCore.GlobalState.ActiveSeries & "')")
+        bd.GrabacionBD("INSERT INTO FACTURAS_MODIFICACION(IBMFACTURAS_MODIFICACION,NBMFACTURAS_MODIFICACION,EBMFACTURAS_MODIFICACION) VALUES ( '" & Replace(numeroOrigen, "'", "''") & "','" & Replace(numerodestino, "'", "''") & "', '" & AppCore.GlobalState.ActiveSeries & "')")
+        bd.GrabacionBD("INSERT INTO VENTAS_MODIFICACION(OBMVENTAS_MODIFICACION,FBMVENTAS_MODIFICACION,EBMVENTAS_MODIFICACION) VALUES('" & Replace(numeroOrigen, "'", "''") & "','" & Replace(fechaventa, "'", "''") & "', '" & AppCore.GlobalState.ActiveSeries & "')")
     End Sub
     Public Sub EliminarReferencia_Modificacion(ByVal bd As ConexionNet, ByVal numerodestino As String)
-        Dim secuencia3 As Integer = bd.GrabacionBD("DELETE FROM VENTAS_MODIFICACION WHERE EBMVENTAS_MODIFICACION = '" & AppCore.GlobalState.ActiveSeries & "' AND OBMVENTAS_MODIFICACION IN (SELECT IBMFACTURAS_MODIFICACION FROM FACTURAS_MODIFICACION WHERE NBMFACTURAS_MODIFICACION = '" & Replace(numerodestino, "'", "''") & "' AND EBMFACTURAS_MODIFICACION = '" & AppCore.GlobalState.ActiveSeries & "')")
-        Dim secuencia2 As Integer = bd.GrabacionBD("DELETE FROM FACTURAS_MODIFICACION WHERE NBMFACTURAS_MODIFICACION = '" & Replace(numerodestino, "'", "''") & "' AND EBMFACTURAS_MODIFICACION = '" & AppCore.GlobalState.ActiveSeries & "'")
+        bd.GrabacionBD("DELETE FROM VENTAS_MODIFICACION WHERE EBMVENTAS_MODIFICACION = '" & AppCore.GlobalState.ActiveSeries & "' AND OBMVENTAS_MODIFICACION IN (SELECT IBMFACTURAS_MODIFICACION FROM FACTURAS_MODIFICACION WHERE NBMFACTURAS_MODIFICACION = '" & Replace(numerodestino, "'", "''") & "' AND EBMFACTURAS_MODIFICACION = '" & AppCore.GlobalState.ActiveSeries & "')")
+        bd.GrabacionBD("DELETE FROM FACTURAS_MODIFICACION WHERE NBMFACTURAS_MODIFICACION = '" & Replace(numerodestino, "'", "''") & "' AND EBMFACTURAS_MODIFICACION = '" & AppCore.GlobalState.ActiveSeries & "'")
 
     End Sub
 
@@ -48,11 +48,11 @@ Public Sub CrearReferencia_Modificacion(ByVal bd As ConexionNet, ByVal numeroOri
     ''' Copies every due entry of ventaOrigen to ventaDestino and writes each one through
     ''' Insert_BD_Local with the terminal code and posted flag.
     ''' </summary>
-    Private Sub InsertSaleDetails(ByVal conexion As UtilidadesNet.ConexionNet, ByVal ventaOrigen As Long, ByVal ventaDestino As Long, Optional ByVal esDigital As Boolean = False)
+    Private Sub CopiarVencimientos(ByVal conexion As UtilidadesNet.ConexionNet, ByVal ventaOrigen As Long, ByVal ventaDestino As Long, Optional ByVal esDigital As Boolean = False)
         Dim consultaInsert As String
         ' The same count goes into OBV on every copied row. For example, three origin entries give
         ' OBV = 3 on all three copies.
-        Dim maxValor As Long = GetMaxValue(conexion, ventaOrigen, esDigital)
+        Dim maxValor As Long = ContarVencimientos(conexion, ventaOrigen, esDigital)
         Dim contador As Integer = 1
         ' From here on, a failing statement is skipped and the next one runs, so an error does not
         ' stop the loop.
@@ -93,7 +93,7 @@ Public Sub CrearReferencia_Modificacion(ByVal bd As ConexionNet, ByVal numeroOri
     ''' Counts only non-null ESBV values (ESVDV of a digital sale). For example, three entries with
     ''' one null ESBV give 2. A null result gives 0.
     ''' </summary>
-    Private Function GetMaxValue(ByVal conexion As UtilidadesNet.ConexionNet, ByVal ventaOrigen As Long, Optional ByVal esDigital As Boolean = False) As Long
+    Private Function ContarVencimientos(ByVal conexion As UtilidadesNet.ConexionNet, ByVal ventaOrigen As Long, Optional ByVal esDigital As Boolean = False) As Long
         Dim cuenta As Long = 0
         Dim mr As System.Data.DataTableReader = conexion.ConsultaBD_DataTableReader(If(esDigital, "select count(ESVDV) AS CUENTA from VENCIMIENTOS_VENTAS_DIGITAL", "select count(ESBV) AS CUENTA from VENCIMIENTOS_BOLETAS") & " where OPV = " & ventaOrigen)
         If mr.Read Then
@@ -102,7 +102,7 @@ Public Sub CrearReferencia_Modificacion(ByVal bd As ConexionNet, ByVal numeroOri
         Return cuenta
     End Function
 
-    Private Sub UpdateSaleDate(ByVal conexion As UtilidadesNet.ConexionNet, ByVal ventaNueva As Long, ByVal ventaOrigen As Long)
-        Dim resultado As Integer = conexion.GrabacionBD("UPDATE VENCIMIENTOS_BOLETAS SET OPV = " & ventaNueva & " , FBV = '" & CStr(obtenerFechaVenta(conexion, ventaOrigen, False)) & "' WHERE OPV = " & ventaOrigen)
+    Private Sub TrasladarVencimientos(ByVal conexion As UtilidadesNet.ConexionNet, ByVal ventaNueva As Long, ByVal ventaOrigen As Long)
+        conexion.GrabacionBD("UPDATE VENCIMIENTOS_BOLETAS SET OPV = " & ventaNueva & " , FBV = '" & CStr(obtenerFechaVenta(conexion, ventaOrigen, False)) & "' WHERE OPV = " & ventaOrigen)
     End Sub
 End Class

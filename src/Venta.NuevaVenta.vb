@@ -77,13 +77,13 @@ Partial Public Class Venta
         MiUpdate = MiUpdate + "IOC2=" & Str(impuesto) & ","
         MiUpdate = MiUpdate + "COMENTARIOS=" & Str(descuento) & ","
 
-        Dim resultado As Integer = bd.Update_BD_Local("FACTURAS", MiUpdate, "", False, "CODIGO=" & GlobalState.CurrentSaleNumber2, False, "", "", "", -1L)
+        bd.Update_BD_Local("FACTURAS", MiUpdate, "", False, "CODIGO=" & GlobalState.CurrentSaleNumber2, False, "", "", "", -1L)
 
     End Sub
 
     Public Sub AsignarClienteCabeceraFactura(ByVal bd As ConexionNet, ByVal NumVentaParametro As Long, ByVal codCliente As Long)
 
-        Dim resultado As Integer = bd.Update_BD_Local("FACTURAS", "COD_CLIENTE=" & codCliente & ",", "", False, "CODIGO=" & NumVentaParametro, False, "", "", "", -1L)
+        bd.Update_BD_Local("FACTURAS", "COD_CLIENTE=" & codCliente & ",", "", False, "CODIGO=" & NumVentaParametro, False, "", "", "", -1L)
 
     End Sub
 
@@ -91,8 +91,6 @@ Partial Public Class Venta
 
         Dim MiInsert As String = ""
         GlobalState.CurrentSaleNumber2 = ObtenerNumVenta(bd)
-        Dim tempfecha As Date = System.DateTime.Now.ToShortDateString
-        Dim temphora As Date = System.DateTime.Now.ToShortTimeString
 
         MiInsert = MiInsert + "CODIGO=" & GlobalState.CurrentSaleNumber2 & ","
         MiInsert = MiInsert + "FECHA='" & System.DateTime.Now.ToShortDateString & "',"
@@ -162,7 +160,6 @@ Partial Public Class Venta
 
     End Sub
     Public Sub AbrirCajetin(ByVal bd As ConexionNet, ByVal con As OleDbConnection)
-        Dim salir As Boolean = True
 
         Dim MyDataReader4 = bd.ConsultaBD_DataTableReader("SELECT CONFIG_COMAND FROM FORMAS_PAGO where CODIGO='" & Replace(GlobalState.CurrentUser, "'", "''") & "'")
         If MyDataReader4.Read Then
@@ -179,9 +176,7 @@ Partial Public Class Venta
                 If UBound(Split(MyDataReader4("CONFIG_COMAND"), ",")) > 2 Then bauds = Split(MyDataReader4("CONFIG_COMAND"), ",")(2)
                 If UBound(Split(MyDataReader4("CONFIG_COMAND"), ",")) > 3 Then paridad = Split(MyDataReader4("CONFIG_COMAND"), ",")(3)
                 If UBound(Split(MyDataReader4("CONFIG_COMAND"), ",")) >= 4 Then databits = Split(MyDataReader4("CONFIG_COMAND"), ",")(4)
-                Dim aux As String = IIf(IsDBNull(MyDataReader4("CONFIG_COMAND")), "", MyDataReader4("CONFIG_COMAND"))
 
-                salir = False
                 Dim cajon As New DisenoTicket.CajonMonedas
                 cajon.Abrir(GlobalState.CurrentSaleNumber, GlobalState.ReceiptPrinter, conexname, puerto, bauds, paridad, databits)
 

@@ -184,12 +184,12 @@ Public Class VentaTests
                          "(6, 1, 1, 1, 0, 8, 1, 2, 0, 0, 0, 4, 30, 30, 0, '2026-06-01', 1)")
         Bd().GrabacionBD("INSERT INTO ventas (OPV, FPV) VALUES (9, '2026-03-01')")
 
-        ConComaDecimal(Sub() Privado(venta, "InsertSaleDetails", Bd(), 5L, 9L, False))
-        Privado(venta, "InsertSaleDetails", Bd(), 6L, 10L, True)
+        ConComaDecimal(Sub() Privado(venta, "CopiarVencimientos", Bd(), 5L, 9L, False))
+        Privado(venta, "CopiarVencimientos", Bd(), 6L, 10L, True)
         Assert.Equal("9|2|1|10.5|2026-04-01,9|2|2|10.5|2026-05-01,10|1|1|30.0|2026-06-01",
                      Valor("SELECT group_concat(OPV || '|' || OBV || '|' || ESBV || '|' || IBV || '|' || FVBV) FROM (SELECT * FROM VENCIMIENTOS_BOLETAS WHERE OPV > 5 ORDER BY OPV, ESBV)"))
 
-        Privado(venta, "UpdateSaleDate", Bd(), 11L, 9L)
+        Privado(venta, "TrasladarVencimientos", Bd(), 11L, 9L)
         Assert.Equal({2L, 0L}, {Valor("SELECT COUNT(*) FROM VENCIMIENTOS_BOLETAS WHERE OPV=11 AND FBV='" & CStr(New Date(2026, 3, 1)) & "'"), Valor("SELECT COUNT(*) FROM VENCIMIENTOS_BOLETAS WHERE OPV=9")})
     End Sub
 
