@@ -68,9 +68,7 @@ Public Class frmEmpleados
 
 #Region "FORMULARIOS OBJETO PANEL CAMBIO DE ROLES PCAJA"
     Private Sub ClickenImagen(sender As Object, e As ObjetoPanel)
-        Dim a As New ObjetoPanel
-        a = e
-        Dim objPanelEmpleados As GlobalState.PanelItem = a.Valor
+        Dim objPanelEmpleados As GlobalState.PanelItem = e.Valor
         Valor.Add(objPanelEmpleados)
         lblNomEmpledo.Text = objPanelEmpleados.Description & " " & objPanelEmpleados.Category.Substring(0, 1)
         lblNomEmpledo.Tag = objPanelEmpleados.Code
@@ -150,11 +148,11 @@ Public Class frmEmpleados
 
             If btnTecla.Tag.Length > 1 Then ' Si el Tag tiene más de un carácter hacemos ...
                 If btnTecla.Tag = "bt_intro" Then
-                    ValorEscribir = 8 ' Convertimos a ASCII
+                    ValorEscribir = Keys.Back ' Convertimos a ASCII
 
                 Else
                     If btnTecla.Tag = "aa" Then
-                        ValorEscribir = 32
+                        ValorEscribir = Keys.Space
                     End If
                 End If
             Else
@@ -166,9 +164,9 @@ Public Class frmEmpleados
             On Error Resume Next
             If ComponenteTextBox.ReadOnly = False Then
 
-                If ValorEscribir = 8 And Len(ComponenteTextBox.Text) > 0 Then ' Según el código ASCII que sea le asigno una acción distinta 
+                If ValorEscribir = Keys.Back And Len(ComponenteTextBox.Text) > 0 Then ' Según el código ASCII que sea le asigno una acción distinta 
                     ComponenteTextBox.Text = ComponenteTextBox.Text.Substring(0, Len(ComponenteTextBox.Text) - 1)
-                ElseIf ValorEscribir <> 8 And ValorEscribir <> 13 Then ' Si no es la tecla de borrar, ni la de Intro, sigo añadiendo valores al TextBox
+                ElseIf ValorEscribir <> Keys.Back And ValorEscribir <> Keys.Enter Then ' Si no es la tecla de borrar, ni la de Intro, sigo añadiendo valores al TextBox
                     ComponenteTextBox.Text = ComponenteTextBox.Text & Chr(ValorEscribir)
                 End If
             End If

@@ -44,7 +44,7 @@ Public Class frmImpresoras
         End If
     End Sub
 
-    Private Sub frmSeleccionarImpresoras_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmImpresoras_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call cargarimpresorasdisponibles()
     End Sub
     Sub cargarimpresorasdisponibles()
@@ -55,11 +55,10 @@ Public Class frmImpresoras
         rs = GlobalState.NetConnection.ConsultaBD_DataTableReader(instruccion)
 
         Do While rs.Read = True
-            Dim cont As Integer
-            cont = Me.grid.Rows.Add
+            Me.grid.Rows.Add()
             Dim id As Integer
             ' AllowUserToAddRows is off, so there is no placeholder row and the last index is the
-            ' row just added, the same as cont.
+            ' row just added.
             id = Me.grid.Rows.Count - 1
             ' Each key must name both a grid column and a column returned by the query, or the
             ' indexer throws.

@@ -73,7 +73,7 @@ Public Class frmSelEntradas
 
             'Si se pulsa en la columna borrar, borramos esa entrada
             If (grid.Rows(fila).Cells("Borrar").ColumnIndex = e.ColumnIndex) Then
-                Dim res = GlobalState.NetConnection.GrabacionBD("DELETE from ENTRADA WHERE codigo=" & grid.Rows(fila).Cells("codigo").Value)
+                GlobalState.NetConnection.GrabacionBD("DELETE from ENTRADA WHERE codigo=" & grid.Rows(fila).Cells("codigo").Value)
                 CargarGrid()
             Else
                 lblNombre.Text = grid.Rows(fila).Cells("Nombre").Value
@@ -90,7 +90,7 @@ Public Class frmSelEntradas
     End Sub
 
 
-    Private Sub frmSeleccionEntrada_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmSelEntradas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         frAlta.Location = frSeleccion.Location
 
         CargarGrid()
@@ -109,8 +109,7 @@ Public Class frmSelEntradas
 
         grid.Rows.Clear()
         While Reader.Read
-            Dim fila As Integer
-            fila = grid.Rows.Add
+            grid.Rows.Add()
             iFila = grid.Rows.Count - 1
             grid.Rows(iFila).Cells("Nombre").Value = Reader("nombre")
 
@@ -162,19 +161,19 @@ Public Class frmSelEntradas
         Dim existe As Boolean = False
         Dim sql As String
         sql = StringResources.Texto(8924)
-        Dim _readeR1 As DataTableReader
-        _readeR1 = GlobalState.NetConnection.ConsultaBD_DataTableReader(sql)
-        If _readeR1.Read Then
+        Dim Reader As DataTableReader
+        Reader = GlobalState.NetConnection.ConsultaBD_DataTableReader(sql)
+        If Reader.Read Then
             existe = True
         End If
-        _readeR1.Close()
+        Reader.Close()
 
         If existe Then
             'Hago update 
-            Dim res = GlobalState.NetConnection.Update_BD_Local("ACCIONES", StringResources.Texto(9101) & lblCod.Text & StringResources.Texto(3555), "", False, StringResources.Texto(9114), False, "", "", "", -1)
+            GlobalState.NetConnection.Update_BD_Local("ACCIONES", StringResources.Texto(9101) & lblCod.Text & StringResources.Texto(3555), "", False, StringResources.Texto(9114), False, "", "", "", -1)
         Else
             'Si hay insertado alguna vez un producto, actualiza la cantidad, si no ha insertado ninguna vez, hace un insert
-            Dim res = GlobalState.NetConnection.GrabacionBD("INSERT INTO TEMPORAL_ENTRADA(CODIGO, CANTIDAD) VALUES(" & lblCod.Text & ",1)")
+            GlobalState.NetConnection.GrabacionBD("INSERT INTO TEMPORAL_ENTRADA(CODIGO, CANTIDAD) VALUES(" & lblCod.Text & ",1)")
         End If
     End Sub
 

@@ -291,11 +291,11 @@ Module GlobalState
         If pColorFondoLabel Then panel.ColorFondoLabel = pButtonColor
         panel.FuenteTextoBoton = New Font(StringResources.GetString(12800), pFontSize, pTextStyle)
         panel.TextoBoton = pTextoBoton
-        CType(panel, Control).Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+        panel.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         ' Only the large size overrides the heights (120 for button and image, 20 for label) and
         ' adds a 25-pixel right margin; otherwise the control's own defaults stay.
         If pLargeSize Then
-            CType(panel, Control).Margin = New Padding(0, 0, 25, 0)
+            panel.Margin = New Padding(0, 0, 25, 0)
             panel.AltoBoton = 120
             panel.AltoImagen = 120
             panel.AltoLabel = 20
