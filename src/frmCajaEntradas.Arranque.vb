@@ -67,7 +67,7 @@ Partial Public Class frmCajaEntradas
         Dim CadenaConexion As String
         CadenaConexion = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\datos\Informes.accdb"
         ' The connection is only created here. Callers must open it themselves.
-        GlobalState.BackupConnection = New OleDb.OleDbConnection(CadenaConexion)
+        GlobalState.ReportConnection = New OleDb.OleDbConnection(CadenaConexion)
     End Sub
 
     Private Sub SelectDatabaseFile()

@@ -9,7 +9,7 @@ Public Class ArranqueTests
         ' Building the till once names the Informes database in GlobalState and makes the
         ' colour and translation tables.
         NuevaCaja()
-        Dim informes As New UtilidadesNet.ConexionNet(GlobalState.BackupConnection)
+        Dim informes As New UtilidadesNet.ConexionNet(GlobalState.ReportConnection)
         informes.GrabacionBD("DELETE FROM datos_pc")
         informes.GrabacionBD("INSERT INTO datos_pc (Disco, procesador) VALUES ('7', '2031')")
         informes.GrabacionBD("INSERT INTO datos_pc (Disco, procesador) VALUES ('8', '2032')")

@@ -18,7 +18,6 @@ Module GlobalState
     Public CompanyCode As String
     Public FiscalYear As String
     Public Languages As IdiomasNet
-    Public BackupConnection As OleDbConnection
     Public DefaultTextValue As String
     Public IsSessionOpen As Boolean
     Public SessionToken As String

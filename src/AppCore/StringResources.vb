@@ -1,7 +1,7 @@
 Namespace Global.AppCore
 ''' <summary>
 ''' The program's hidden strings. Their table is not in this source, so every id gives an empty
-''' string; a job that runs through one stops there.
+''' string, and what runs through one stops there.
 ''' </summary>
 Module StringResources
 
