@@ -2,7 +2,6 @@ Imports Impresoras
 Imports AppCore
 
 Partial Public Class frmCajaEntradas
-    Inherits System.Windows.Forms.Form
 
     'Requerido por el Diseñador de Windows Forms
 

@@ -5,7 +5,6 @@ Imports Avisos
 Imports AppCore
 
 Partial Public Class frmCajaEntradas
-    Inherits System.Windows.Forms.Form
 
     Private Sub EntregaChanged(sender As Object, e As EventArgs) Handles txtEntregaCliente.TextChanged
 

@@ -1,5 +1,4 @@
 Partial Class frmCajaEntradas
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents cmdSalir As System.Windows.Forms.Button
     Friend WithEvents Lb_empleados As System.Windows.Forms.Label

@@ -7,7 +7,6 @@ Imports Impresoras
 Imports AppCore
 
 Partial Public Class frmCajaEntradas
-    Inherits System.Windows.Forms.Form
 
     Private Sub HandleFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
 
