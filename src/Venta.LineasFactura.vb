@@ -22,7 +22,7 @@ Partial Public Class Venta
     ''' discounted base, writes the results back into the row, saves the temp line and splits
     ''' shared-sale amounts.
     ''' </summary>
-    Private Sub ProcessInvoiceRows(ByVal conexion As ConexionNet, ByVal codVenta As Long, ByVal cantidadFactura As Double, ByVal dgvproductos As DataGridView, ByVal txtIva As TextBox)
+    Private Sub AplicarDescuentoLineas(ByVal conexion As ConexionNet, ByVal codVenta As Long, ByVal cantidadFactura As Double, ByVal dgvproductos As DataGridView, ByVal txtIva As TextBox)
         Dim dgvrImpuestos As DataGridViewRow
         Dim subtotal As Double
         Dim recargo_equivalencia As Double
@@ -80,11 +80,11 @@ Partial Public Class Venta
             End If
 
             ' Totals are recomputed after every row, so VentasTemp reflects the rows saved so far.
-            ShowTotalInTextBox(conexion, codVenta, txtIva)
+            ActualizarTotalesVenta(conexion, codVenta, txtIva)
         Next
 
     End Sub
-    Private Sub ShowTotalInTextBox(ByVal conexion As ConexionNet, ByVal codVenta As Long, ByVal txtIva As TextBox)
+    Private Sub ActualizarTotalesVenta(ByVal conexion As ConexionNet, ByVal codVenta As Long, ByVal txtIva As TextBox)
         ' All sums are NULL when the sale has no temp lines; they are written and shown as 0.
         Dim consultaGrosor = "SELECT SUM(ImporteSinRecargoEquivalencia) AS Base, SUM(ImporteRecargoEquivalencia)as IvaRecargoEquivalencia, SUM(iva)as Iva,SUM(Descuento)as Descuento From LineasFacturaTemp where codVenta=" & codVenta
         Dim drGrosor As DataTableReader = conexion.ConsultaBD_DataTableReader(consultaGrosor)
@@ -250,7 +250,7 @@ Partial Public Class Venta
         End If
         Return devuelto
     End Function
-    Private Function GetAmountByCode(ByVal conexion As ConexionNet, ByVal codventa As String) As Double
+    Private Function ObtenerImporteVenta(ByVal conexion As ConexionNet, ByVal codventa As String) As Double
         Dim resultado As Double = 0
         ' CLng throws when codventa is not numeric; a sale with no lines yields 0.
         Dim dr As DataTableReader = conexion.ConsultaBD_DataTableReader("SELECT sum(importeTotal) as total from LineasFacturaTemp where codVenta=" & CLng(codventa))

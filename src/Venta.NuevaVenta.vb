@@ -195,7 +195,7 @@ Partial Public Class Venta
             Case Campos.descPorcentaje
                 porcentaje = importe
         End Select
-        ProcessInvoiceRows(bd, GlobalState.CurrentSaleNumber2, porcentaje, grid, cajaTotal)
+        AplicarDescuentoLineas(bd, GlobalState.CurrentSaleNumber2, porcentaje, grid, cajaTotal)
 
 
     End Sub
